@@ -1,0 +1,57 @@
+Public Class Form_LPModule
+    Dim mNameList As New List_Class
+    Dim mLPList As New List_Class
+    Dim mYearList As New List_Class
+    Dim PersonEngine As New Engine
+    Dim LPEngine As New Class_LP
+
+    Private Sub Form_LP_Module_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        Call NameList_Read(mNameList, Me.List_NameList)
+
+        ' The form stays open with an empty list.
+        If mNameList.GetArrayCount(1) = 0 Then
+            MsgBox("No name defined")
+            Exit Sub
+        End If
+
+    End Sub
+
+    Private Sub List_LuckPeriod_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List_LuckPeriod.SelectedIndexChanged
+
+        Dim i As Integer
+
+        If mYearList.GetArrayCount(Me.List_LuckPeriod.SelectedIndex + 1) = 0 Then
+            Exit Sub
+        End If
+        Me.List_YearPeriod.Items.Clear()
+        For i = 1 To mYearList.GetArrayCount(Me.List_LuckPeriod.SelectedIndex + 1)
+            Me.List_YearPeriod.Items.Add(mYearList.Item(Me.List_LuckPeriod.SelectedIndex + 1, i))
+        Next i
+
+    End Sub
+
+    Private Sub List_YearPeriod_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List_YearPeriod.SelectedIndexChanged
+
+        Dim BazuGan As Integer
+
+        ' Clearing the year list when the period changes can raise this event with nothing
+        ' selected.
+        If List_YearPeriod.SelectedIndex < 0 Then
+            Exit Sub
+        End If
+
+        ' List indexes start at 0 but luck periods are numbered from 1, so the first period in the
+        ' list is period 1.
+        BazuGan = Me.List_LuckPeriod.SelectedIndex + 1
+
+        ' Each year item must convert to Double, or CDbl throws.
+        Call LPEngine.Compute_Luck_YearlyLuck(PersonEngine, PersonEngine.Get_LuckPillar_Parameter(BazuGan, Class_Enum.eLuckPillarParameterType.Heavenly), _
+                        PersonEngine.Get_LuckPillar_Parameter(BazuGan, Class_Enum.eLuckPillarParameterType.Earthly), _
+                        CDbl(List_YearPeriod.Items(List_YearPeriod.SelectedIndex)))
+
+        Me.TextBox_Summary.Text = LPEngine.GetResult_LuckPillarAnalysis
+
+    End Sub
+
+End Class
