@@ -84,6 +84,14 @@ Partial Public Class Class_Basic_Engine
             End Select
         End Set
     End Property
+    ''' <summary>
+    ''' An Integer index 1 to 12 reads the hidden stem, as the base class's default property does.
+    ''' </summary>
+    Default Public ReadOnly Property engineproperty(ByVal index As Integer) As Object
+        Get
+            Return HiddenElement(index)
+        End Get
+    End Property
     Public Function Get_LuckPillar_Parameter(indexnumber As Integer, LP_type As Class_Enum.eLuckPillarParameterType) As Integer
         If LP_type = Class_Enum.eLuckPillarParameterType.StartingAge Then
             ' Three days from the season marker count as one year of starting age. Assigning the
@@ -191,6 +199,19 @@ Partial Public Class Class_Basic_Engine
         Else
             Exit Sub
         End If
+    End Sub
+    ''' <summary>
+    ''' Column 1 is the House of Life and column 2 the House of Conception; row 1 holds the stem and
+    ''' row 2 the branch. Life counts from the month and hour branches, and its stem follows the
+    ''' year stem as the month stems do.
+    ''' </summary>
+    Private Sub DetermineHouseofLife()
+        Dim LifeBranch As Integer = ((8 - Element(7) - Element(5)) Mod 12 + 24) Mod 12
+        If LifeBranch = 0 Then LifeBranch = 12
+        HouseArray(1.0, 1.0) = (((Element(4) - 1) Mod 5) * 2 + 2 + (LifeBranch + 9) Mod 12) Mod 10 + 1
+        HouseArray(1.0, 2.0) = LifeBranch
+        HouseArray(2.0, 1.0) = Element(3) Mod 10 + 1
+        HouseArray(2.0, 2.0) = (Element(7) + 2) Mod 12 + 1
     End Sub
     Public Sub compute()
         Compute2()
