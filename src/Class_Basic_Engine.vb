@@ -122,7 +122,8 @@ Partial Public Class Class_Basic_Engine
         End If
     End Function
     Public Function getchart_main_elementstr(ByVal index As Double) As String
-        getchart_main_elementstr = ""
+        If index <= 4 Then Return Get_H_ElementString(Element(index))
+        Return Get_E_ElementString(Element(index))
     End Function
 
     Private Sub Compute2()

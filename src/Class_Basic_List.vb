@@ -2,6 +2,21 @@ Public Class List_Class
     Inherits Class_Basic_List
     Public Sub New()
     End Sub
+
+    ''' <summary>
+    ''' Other names of the default ArrayItem(column, row).
+    ''' </summary>
+    Public ReadOnly Property value(ByVal ListColumn As Double, ByVal ListIndex As Double) As Object
+        Get
+            Return ArrayItem(ListColumn, ListIndex)
+        End Get
+    End Property
+
+    Public ReadOnly Property Item(ByVal ListColumn As Double, ByVal ListIndex As Double) As Object
+        Get
+            Return ArrayItem(ListColumn, ListIndex)
+        End Get
+    End Property
 End Class
 
 ''' <summary>

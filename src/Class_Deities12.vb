@@ -10,7 +10,7 @@ Public Class Class_Deities12
     ''' <summary>
     ''' Indexed by e12DeitiesType value, 1 to 12; index 0 is unused.
     ''' </summary>
-    Private DeitiesOption() As Boolean
+    Protected DeitiesOption() As Boolean
 
     Private ComModule As Class_Combination
 
@@ -152,8 +152,7 @@ Public Class Class_Deities12
         DateEngine.compute()
 
         result = GetDeityNumber(DateEngine.Element(6), DateEngine.Element(7))
-        ' GetDeitiesDescription returns an empty string for any index outside 1 to 12.
-        tempstr = GetDeitiesDescription(result - DateEngine.Element(7) + 1)
+        tempstr = GetDeitiesDescription(result)
 
         tempstr = tempstr & vbCrLf & vbTab & _
             DateEngine.Element_Chinese(2) & _

@@ -40,6 +40,36 @@ Public Class Class_Enum
         Water = 5
     End Enum
 
+    ''' <summary>
+    ''' Columns of the name list (see NameList_Read).
+    ''' </summary>
+    Public Enum eNameListColumn
+        Name = 2
+        DateofBirth = 3
+        TimeofReading = 4
+        Gender = 5
+    End Enum
+
+    ''' <summary>
+    ''' The column whose count is the number of names.
+    ''' </summary>
+    Public Enum eNameListRow
+        Name = 1
+    End Enum
+
+    ''' <summary>
+    ''' The gender codes that Engine.Init takes.
+    ''' </summary>
+    Public Enum eGender
+        Male = 1
+        Female = -1
+    End Enum
+
+    Public Enum eGenderType
+        Male = 1
+        Female = -1
+    End Enum
+
     Public Enum eFileType
         eToday = 0
         eNameList = 1
@@ -190,6 +220,7 @@ Public Class Class_Enum
         Shooting_Star
         Mourning_Star
         Crying_Star
+        CommonStar
     End Enum
 
     ''' <summary>

@@ -444,6 +444,71 @@ Public Class Class_God
     End Function
 #End Region
 
+#Region "Compute"
+    ''' <summary>
+    ''' Fills the ten gods of the four stems and the twelve hidden stems against the day master
+    ''' Element(2), finds the stars among the chart's stems and branches, and writes the report.
+    ''' </summary>
+    Public Sub Compute(ByVal EngineUsed As Engine)
+        Dim PillarNames() As String = {"Hour", "Day", "Month", "Year"}
+        Dim DM As Integer = EngineUsed.Element(2)
+        Dim DayBranch As Integer = EngineUsed.Element(6)
+        Dim YearBranch As Integer = EngineUsed.Element(8)
+        Dim MonthBranch As Integer = EngineUsed.Element(7)
+        Dim i, j As Integer
+
+        System.Array.Clear(dStarChart, 1, 16)
+        dStarCount = 0
+        AnalyzeResult = vbCrLf & "--= Ten Gods =--" & vbCrLf
+        For i = 1 To 4
+            d10GodChart4P(i) = Identify10G(DM, EngineUsed.Element(i))
+            AnalyzeResult = AnalyzeResult & PillarNames(i - 1) & ": " & EngineUsed.Element_Chinese(i) & " " & Translate10GodtoString(d10GodChart4P(i)) & "   Hidden:"
+            For j = 1 To 3
+                d10GodChart4H((i - 1) * 3 + j) = Identify10G(DM, EngineUsed((i - 1) * 3 + j))
+                If EngineUsed((i - 1) * 3 + j) > 0 Then
+                    AnalyzeResult = AnalyzeResult & " " & ConvertHEtoChinese(EngineUsed((i - 1) * 3 + j), Class_Enum.ePillarBranchType.Heavenly) & " " & Translate10GodtoString(d10GodChart4H((i - 1) * 3 + j))
+                End If
+            Next
+            AnalyzeResult = AnalyzeResult & vbCrLf
+        Next
+
+        For i = 1 To 4
+            If isHeavenlyVirtueNoble(MonthBranch, EngineUsed.Element(i), Class_Enum.ePillarBranchType.Heavenly) Then AddStar(Class_Enum.eStars.Heavenly_Virtue_Noble)
+            If isMonthlyVirtueStar(MonthBranch, EngineUsed.Element(i), Class_Enum.ePillarBranchType.Heavenly) Then AddStar(Class_Enum.eStars.Monthly_Virtue_Star)
+        Next
+        For i = 5 To 8
+            Dim Branch As Integer = EngineUsed.Element(i)
+            If isNobleMan(DM, Branch) Then AddStar(Class_Enum.eStars.Nobleman_Star)
+            If isIntelligentStar(DM, EngineUsed.Element(4), Branch) Then AddStar(Class_Enum.eStars.Intelligence_Star)
+            If isHeavenlyVirtueNoble(MonthBranch, Branch, Class_Enum.ePillarBranchType.Earthly) Then AddStar(Class_Enum.eStars.Heavenly_Virtue_Noble)
+            If isTravellingHorseStar(DayBranch, YearBranch, Branch) Then AddStar(Class_Enum.eStars.Sky_Horse)
+            If isSolitaryStar(DayBranch, YearBranch, Branch) Then AddStar(Class_Enum.eStars.Solitary_Star)
+            If isLonelyStar(DayBranch, YearBranch, Branch) Then AddStar(Class_Enum.eStars.Lonely_Star)
+            If isSwordStar(DM, Branch) Then AddStar(Class_Enum.eStars.Sword_Star)
+            If isProsperityStar(DM, Branch) Then AddStar(Class_Enum.eStars.Prosperity_Star)
+            If isFlowerofRomanceStar(DayBranch, YearBranch, Branch) Then AddStar(Class_Enum.eStars.Flower_of_Romance_Star)
+            If isPeachBlossomStar(DM, Branch) Then AddStar(Class_Enum.eStars.Peach_Blossom_Star)
+            If isShootingStar(DayBranch, YearBranch, Branch) Then AddStar(Class_Enum.eStars.Shooting_Star)
+            If isMourningStar(DayBranch, YearBranch, Branch) = Class_Enum.eStars.CommonStar Then AddStar(Class_Enum.eStars.Mourning_Star)
+        Next
+
+        AnalyzeResult = AnalyzeResult & vbCrLf & "--= Stars =--" & vbCrLf
+        For i = 1 To dStarCount
+            AnalyzeResult = AnalyzeResult & dStarChart(i).ToString().Replace("_", " ") & vbCrLf
+        Next
+        If dStarCount = 0 Then AnalyzeResult = AnalyzeResult & "None" & vbCrLf
+    End Sub
+
+    ''' <summary>
+    ''' Each star is listed once.
+    ''' </summary>
+    Private Sub AddStar(ByVal Star As Class_Enum.eStars)
+        If System.Array.IndexOf(dStarChart, Star, 1, dStarCount) >= 0 Then Exit Sub
+        dStarCount = dStarCount + 1
+        dStarChart(dStarCount) = Star
+    End Sub
+#End Region
+
 #Region "Utilities subroutines"
     ''' <summary>
     ''' Array.Clear resets indices 1 to the upper bound of each array to the enum's zero value and

@@ -49,6 +49,27 @@ Public Class Class_HV
         Return Result
     End Function
 
+    ''' <summary>
+    ''' The day pillar's group of ten days leaves two branches void: group 1 (甲子) leaves 11 and 12,
+    ''' group 2 leaves 9 and 10, and so on down to group 6 (甲寅), which leaves 1 and 2. mHVList(1 to
+    ''' 4) marks the hour, day, month and year pillars whose branch is void.
+    ''' </summary>
+    Public Sub Compute(ByVal EngineUsed As Engine)
+        Dim PillarNames() As String = {"Hour", "Day", "Month", "Year"}
+        Dim Group As Integer = HeavenVoidGroupCheck(EngineUsed.Element(2), EngineUsed.Element(6))
+        HeavenVoidAnalysisStr = vbCrLf & "--= Heaven Void =--" & vbCrLf
+        System.Array.Clear(mHVList, 0, mHVList.Length)
+        If Group = -1 Then
+            HeavenVoidAnalysisStr = HeavenVoidAnalysisStr & "None" & vbCrLf
+            Exit Sub
+        End If
+        HeavenVoidAnalysisStr = HeavenVoidAnalysisStr & "Void branches: " & ConvertHEtoChinese(13 - 2 * Group, Class_Enum.ePillarBranchType.Earthly) & " " & ConvertHEtoChinese(14 - 2 * Group, Class_Enum.ePillarBranchType.Earthly) & vbCrLf
+        For i As Integer = 1 To 4
+            mHVList(i) = EngineUsed.Element(4 + i) = 13 - 2 * Group Or EngineUsed.Element(4 + i) = 14 - 2 * Group
+            If mHVList(i) Then HeavenVoidAnalysisStr = HeavenVoidAnalysisStr & PillarNames(i - 1) & " pillar is void" & vbCrLf
+        Next
+    End Sub
+
     Public Function GetAnalysisResult() As String
         GetAnalysisResult = HeavenVoidAnalysisStr
     End Function

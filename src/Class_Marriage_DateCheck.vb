@@ -112,9 +112,7 @@ Partial Public Class Class_Marriage_DateCheck
             DateEngine.Init(DateString, ChartHour.ToString & ":00:00", 1)
             DateEngine.compute()
             Dim ClashFlag As Boolean = False
-            ' Reads all six person slots whatever mPersonIndexCount is, so Init must have filled
-            ' all six first.
-            For Index As Integer = 1 To 6
+            For Index As Integer = 1 To mPersonIndexCount
                 If CheckforClashes(-1, -1, _
                                    PersonEngine(Index).Element(eElementType.E_Y), _
                                    DateEngine.Element(eElementType.E_H)) = True Then

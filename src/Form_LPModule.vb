@@ -17,6 +17,30 @@ Public Class Form_LPModule
 
     End Sub
 
+    ''' <summary>
+    ''' Charts the chosen person, lists the luck periods and keeps the ten years of each period in
+    ''' mYearList, one column a period.
+    ''' </summary>
+    Private Sub List_NameList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List_NameList.SelectedIndexChanged
+        Dim index As Integer = Namelist_GetCorrespondingIndex_from_mList(mNameList, List_NameList.Text)
+        If index = 0 Then Exit Sub
+        PersonEngine.Init(mNameList(2, index), mNameList(3, index), mNameList(4, index), If(Val(mNameList(5, index)) = 0, 1, -1))
+        PersonEngine.compute()
+        mYearList.Re_Initialize()
+        List_LuckPeriod.Items.Clear()
+        List_YearPeriod.Items.Clear()
+        Dim StartingAge As Integer = PersonEngine.Get_LuckPillar_Parameter(0, Class_Enum.eLuckPillarParameterType.StartingAge)
+        For Period As Integer = 1 To PersonEngine.Get_LuckPillar_Parameter(0, Class_Enum.eLuckPillarParameterType.MaxCount)
+            Dim Age As Integer = StartingAge + 10 * (Period - 1)
+            List_LuckPeriod.Items.Add("Age " & Age & " to " & (Age + 9) & "   " & _
+                ConvertHEtoChinese(PersonEngine.Get_LuckPillar_Parameter(Period, Class_Enum.eLuckPillarParameterType.Heavenly), Class_Enum.ePillarBranchType.Heavenly) & _
+                ConvertHEtoChinese(PersonEngine.Get_LuckPillar_Parameter(Period, Class_Enum.eLuckPillarParameterType.Earthly), Class_Enum.ePillarBranchType.Earthly))
+            For Year As Integer = 0 To 9
+                mYearList(CDbl(Period)) = CDate(PersonEngine.mDOB).Year + Age + Year
+            Next
+        Next
+    End Sub
+
     Private Sub List_LuckPeriod_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List_LuckPeriod.SelectedIndexChanged
 
         Dim i As Integer

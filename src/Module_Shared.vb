@@ -95,4 +95,276 @@ Public Module Module_Shared
     Public Function FindDaysFromStartSeasonMarker(ByVal DateStr As String) As Integer
         Return FindDaysFromSeasonMarker(CDate(DateStr), -1)
     End Function
+
+    Private ReadOnly ElementNames() As String = {"Wood", "Fire", "Earth", "Metal", "Water"}
+    Private ReadOnly BranchElements() As eElementNatureType = {
+        eElementNatureType.Water, eElementNatureType.Earth, eElementNatureType.Wood, eElementNatureType.Wood,
+        eElementNatureType.Earth, eElementNatureType.Fire, eElementNatureType.Fire, eElementNatureType.Earth,
+        eElementNatureType.Metal, eElementNatureType.Metal, eElementNatureType.Earth, eElementNatureType.Water}
+    Private ReadOnly Colours() As String = {"Green, Teal", "Red, Orange, Purple", "Yellow, Beige, Brown", "White, Gold, Silver, Grey", "Black, Blue"}
+    Private ReadOnly AnimalNames() As String = {"Rat", "Ox", "Tiger", "Rabbit", "Dragon", "Snake", "Horse", "Goat", "Monkey", "Rooster", "Dog", "Pig"}
+    Private Const AnimalChinese As String = "鼠牛虎兔龙蛇马羊猴鸡狗猪"
+    Private ReadOnly NameList_File_Path As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "NameList.txt")
+    Private ReadOnly TodayList_File_Path As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TodayList.txt")
+
+#Region "Elements"
+    ''' <summary>
+    ''' Stems 1 and 2 are Wood, 3 and 4 Fire and so on; branches follow their season.
+    ''' </summary>
+    Public Function Get_ElementNature(ByVal value As Integer, ByVal BranchType As ePillarBranchType) As eElementNatureType
+        If BranchType = ePillarBranchType.Heavenly And value >= 1 And value <= 10 Then Return (value + 1) \ 2
+        If BranchType = ePillarBranchType.Earthly And value >= 1 And value <= 12 Then Return BranchElements(value - 1)
+        Return eElementNatureType.NoElement
+    End Function
+
+    ''' <summary>
+    ''' Takes an element name, or a stem number as text.
+    ''' </summary>
+    Public Function Get_ElementNature(ByVal Text As String) As eElementNatureType
+        If IsNumeric(Text) Then Return Get_ElementNature(CInt(Text), ePillarBranchType.Heavenly)
+        Return Convert_to_eElementNaturetype(Text)
+    End Function
+
+    Public Function Get_H_ElementString(ByVal Stem As Integer) As String
+        Return Get_ElementNatureString(Get_ElementNature(Stem, ePillarBranchType.Heavenly))
+    End Function
+
+    Public Function Get_E_ElementString(ByVal Branch As Integer) As String
+        Return Get_ElementNatureString(Get_ElementNature(Branch, ePillarBranchType.Earthly))
+    End Function
+
+    Public Function Get_ElementNatureString(ByVal Element As eElementNatureType) As String
+        If Element < eElementNatureType.Wood Or Element > eElementNatureType.Water Then Return ""
+        Return ElementNames(Element - 1)
+    End Function
+
+    Public Function Convert_to_eElementNaturetype(ByVal Text As String) As eElementNatureType
+        Return Array.IndexOf(ElementNames, Trim(Text)) + 1
+    End Function
+
+    ''' <summary>
+    ''' How element A stands to element B: born of B, destroyed by B, drained by B (A gives birth
+    ''' to B), destroying B, or the same element (ControlElement).
+    ''' </summary>
+    Public Function BirthDestroyCycle(ByVal A As eElementNatureType, ByVal B As eElementNatureType) As eBirthDestroy
+        If A = eElementNatureType.NoElement Or B = eElementNatureType.NoElement Then Return eBirthDestroy.none
+        If A = B Then Return eBirthDestroy.ControlElement
+        If B Mod 5 + 1 = A Then Return eBirthDestroy.BirthElement
+        If (B + 1) Mod 5 + 1 = A Then Return eBirthDestroy.DestroyByTargetElement
+        If A Mod 5 + 1 = B Then Return eBirthDestroy.DrainByTargetElement
+        Return eBirthDestroy.DestroyTargetElement
+    End Function
+
+    ''' <summary>
+    ''' The season of the month branch holds the day master's element or the element that gives
+    ''' birth to it.
+    ''' </summary>
+    Public Function BornInFavourableSeason(ByVal DayStem As Integer, ByVal MonthBranch As Integer) As Boolean
+        Select Case BirthDestroyCycle(Get_ElementNature(DayStem, ePillarBranchType.Heavenly), Get_ElementNature(MonthBranch, ePillarBranchType.Earthly))
+            Case eBirthDestroy.BirthElement, eBirthDestroy.ControlElement
+                Return True
+        End Select
+        Return False
+    End Function
+
+    Public Function sGetColourTypes(ByVal Element As eElementNatureType) As String
+        If Get_ElementNatureString(Element) = "" Then Return ""
+        Return Get_ElementNatureString(Element) & ": " & Colours(Element - 1)
+    End Function
+
+    Public Function Get_Celestrial_Animal(ByVal Branch As Integer, ByVal Language As eLanguageType) As String
+        If Branch < 1 Or Branch > 12 Then Return ""
+        If Language = eLanguageType.eLanguageType_Chinese Then Return AnimalChinese(Branch - 1)
+        Return AnimalNames(Branch - 1)
+    End Function
+
+    ''' <summary>
+    ''' The branch with its two clock hours, such as "子 (2300-0100)".
+    ''' </summary>
+    Public Function Get_E_ElementHourString(ByVal Branch As Integer) As String
+        Dim StartHour As Integer = (Branch * 2 + 21) Mod 24
+        Return ConvertHEtoChinese(Branch, ePillarBranchType.Earthly) & " (" & Format(StartHour, "00") & "00-" & Format((StartHour + 2) Mod 24, "00") & "00)"
+    End Function
+
+    Public Function ConvertLifeCycleStagetoString(ByVal Stage As eLifeCycleofTenHeavenlyStem) As String
+        Return Stage.ToString().Replace("_", " ")
+    End Function
+
+    Public Function ConvertLifeCycleStrengthtoString(ByVal Strength As eLifeCycleStrength) As String
+        Return Strength.ToString()
+    End Function
+#End Region
+
+#Region "Ten gods of a date"
+    Public Function Get_HiddenElement(ByVal EngineUsed As Engine, ByVal BranchIndex As Integer, ByVal HiddenIndex As Integer) As Integer
+        Return CInt(Get_HiddenStem(EngineUsed.Element(BranchIndex))(1, HiddenIndex))
+    End Function
+
+    ''' <summary>
+    ''' The ten god of the date's stem Element(Index) against the person's day master.
+    ''' </summary>
+    Public Function Get10Gods(ByVal Person As Engine, ByVal DateUsed As Engine, ByVal Index As Integer, ByVal Language As eLanguageType) As String
+        Return Translate10God(New Class_God().Identify10G(Person.Element(2), DateUsed.Element(Index)), Language)
+    End Function
+
+    Public Function Get10GodsHidden(ByVal Person As Engine, ByVal DateUsed As Engine, ByVal BranchIndex As Integer, ByVal HiddenIndex As Integer, ByVal Language As eLanguageType) As String
+        Return Translate10God(New Class_God().Identify10G(Person.Element(2), Get_HiddenElement(DateUsed, BranchIndex, HiddenIndex)), Language)
+    End Function
+
+    Private Function Translate10God(ByVal God As e10Gods, ByVal Language As eLanguageType) As String
+        If Language = eLanguageType.eLanguageType_Chinese Then Return New Class_God().Translate10GodtoChineseString(God)
+        Return New Class_God().Translate10GodtoString(God)
+    End Function
+#End Region
+
+#Region "Chart text"
+    Public Function Display4PChart(ByVal EngineUsed As Engine, ByVal ChartType As eChartType) As String
+        Select Case ChartType
+            Case eChartType.eType_C_OnlyHeavenStems
+                Return PillarLine(EngineUsed, 1, False)
+            Case eChartType.eType_C_OnlyEarthlyBranches
+                Return PillarLine(EngineUsed, 5, False)
+            Case eChartType.eType_Title_PLY
+                Return "Hour" & vbTab & "Day" & vbTab & "Month" & vbTab & "Year" & vbTab & "Luck" & vbTab & "Year" & vbCrLf
+            Case eChartType.eType_H
+                Return PillarLine(EngineUsed, 1, True) & vbCrLf & PillarLine(EngineUsed, 5, True) & vbCrLf
+        End Select
+        Return PillarLine(EngineUsed, 1, False) & vbCrLf & PillarLine(EngineUsed, 5, False) & vbCrLf
+    End Function
+
+    ''' <summary>
+    ''' Four elements from First on (hour, day, month, year), joined by tabs.
+    ''' </summary>
+    Private Function PillarLine(ByVal EngineUsed As Engine, ByVal First As Integer, ByVal PinYin As Boolean) As String
+        Dim Line(3) As String
+        For i As Integer = 0 To 3
+            Line(i) = If(PinYin, EngineUsed.Element_HanYuPinYin(First + i), EngineUsed.Element_Chinese(First + i))
+        Next
+        Return Join(Line, vbTab)
+    End Function
+
+    ''' <summary>
+    ''' The luck pillars with their starting ages, one line each for ages, stems and branches.
+    ''' </summary>
+    Public Function DisplayLPChart(ByVal EngineUsed As Engine) As String
+        Dim Count As Integer = EngineUsed.Get_LuckPillar_Parameter(0, eLuckPillarParameterType.MaxCount)
+        Dim StartingAge As Integer = EngineUsed.Get_LuckPillar_Parameter(0, eLuckPillarParameterType.StartingAge)
+        Dim Ages(Count - 1), Stems(Count - 1), Branches(Count - 1) As String
+        For i As Integer = 1 To Count
+            Ages(i - 1) = CStr(StartingAge + 10 * (i - 1))
+            Stems(i - 1) = ConvertHEtoChinese(EngineUsed.Get_LuckPillar_Parameter(i, eLuckPillarParameterType.Heavenly), ePillarBranchType.Heavenly)
+            Branches(i - 1) = ConvertHEtoChinese(EngineUsed.Get_LuckPillar_Parameter(i, eLuckPillarParameterType.Earthly), ePillarBranchType.Earthly)
+        Next
+        Return vbCrLf & "--== Luck Pillars ==--" & vbCrLf & Join(Ages, vbTab) & vbCrLf & Join(Stems, vbTab) & vbCrLf & Join(Branches, vbTab) & vbCrLf
+    End Function
+
+    Public Function DisplayInformation() As String
+        Return vbCrLf & vbCrLf & "--== Information ==--" & vbCrLf & "DM 4 Chart ver " & Application.ProductVersion & ", PC Version" & vbCrLf &
+            "Visit Website for more information: http://chartsite.example/home" & vbCrLf & "Written by Alex Porter, 2008" & vbCrLf
+    End Function
+
+    ''' <summary>
+    ''' Splits the "d1*d2*" inline format into column 1.
+    ''' </summary>
+    Public Function reFormat_to_List(ByVal Text As String) As List_Class
+        Dim Result As New List_Class
+        For Each Item As String In Split(Text, "*")
+            If Item <> "" Then Result(1.0) = Item
+        Next
+        Return Result
+    End Function
+#End Region
+
+#Region "Name list"
+    ''' <summary>
+    ''' The name list is a plain file beside the program, one person a line: name, date of birth,
+    ''' time of birth and gender list index (0 Male, 1 Female), separated by tabs. In the list,
+    ''' columns 1 and 2 hold the name, 3 the date, 4 the time and 5 the gender index.
+    ''' </summary>
+    Public Sub NameList_Read(ByVal NameList As List_Class, ByVal Names As ListBox)
+        ReadList(NameList_File_Path, NameList)
+        Names.Items.Clear()
+        For i As Integer = 1 To NameList.GetArrayCount(1)
+            Names.Items.Add(NameList(2, i))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Row 1 holds the TODAY person, in the same columns as the name list.
+    ''' </summary>
+    Public Sub TodayList_Read(ByVal TodayList As List_Class)
+        ReadList(TodayList_File_Path, TodayList)
+    End Sub
+
+    Private Sub ReadList(ByVal FilePath As String, ByVal List As List_Class)
+        List.Re_Initialize()
+        If Not IO.File.Exists(FilePath) Then Exit Sub
+        For Each Line As String In IO.File.ReadAllLines(FilePath)
+            Dim Parts() As String = Line.Split(ControlChars.Tab)
+            If Parts.Length < 4 Then Continue For
+            List(1.0) = Parts(0)
+            For Column As Integer = 0 To 3
+                List(Column + 2.0) = Parts(Column)
+            Next
+        Next
+    End Sub
+
+    Private Sub WriteList(ByVal FilePath As String, ByVal List As List_Class, ByVal SkipRow As Integer)
+        Dim Lines As New List(Of String)
+        For i As Integer = 1 To List.GetArrayCount(1)
+            If i <> SkipRow Then Lines.Add(List(2, i) & vbTab & List(3, i) & vbTab & List(4, i) & vbTab & List(5, i))
+        Next
+        IO.File.WriteAllLines(FilePath, Lines)
+    End Sub
+
+    ''' <summary>
+    ''' eNameList asks for the name and adds the person, or gives a name already in the list the new
+    ''' details; eToday stores the selected person as the TODAY person.
+    ''' </summary>
+    Public Sub NameList_Add(ByVal NameList As List_Class, ByVal Names As ListBox, ByVal DOB As String, ByVal TOB As String, ByVal GenderIndex As Integer, ByVal FileType As eFileType)
+        If FileType = eFileType.eToday Then
+            If Names.Text <> "" Then IO.File.WriteAllText(TodayList_File_Path, Names.Text & vbTab & DOB & vbTab & TOB & vbTab & GenderIndex & vbCrLf)
+            Exit Sub
+        End If
+        Dim Name As String = Trim(InputBox("Name of the person", "Add Name"))
+        If Name = "" Then Exit Sub
+        Dim Row As Integer = Namelist_GetCorrespondingIndex_from_mList(NameList, Name)
+        If Row = 0 Then
+            NameList(1.0) = Name
+            NameList(2.0) = Name
+            NameList(3.0) = DOB
+            NameList(4.0) = TOB
+            NameList(5.0) = GenderIndex
+        Else
+            NameList(3.0, Row) = DOB
+            NameList(4.0, Row) = TOB
+            NameList(5.0, Row) = GenderIndex
+        End If
+        WriteList(NameList_File_Path, NameList, 0)
+        NameList_Read(NameList, Names)
+        Namelist_Hightlight(Names, Name)
+    End Sub
+
+    Public Sub NameList_Delete(ByVal NameList As List_Class, ByVal Names As ListBox)
+        Dim Row As Integer = Namelist_GetCorrespondingIndex_from_mList(NameList, Names.Text)
+        If Row = 0 Then Exit Sub
+        WriteList(NameList_File_Path, NameList, Row)
+        NameList_Read(NameList, Names)
+    End Sub
+
+    ''' <summary>
+    ''' The row of the name in the list, ignoring case; 0 when it is not there.
+    ''' </summary>
+    Public Function Namelist_GetCorrespondingIndex_from_mList(ByVal NameList As List_Class, ByVal Name As Object) As Integer
+        For i As Integer = 1 To NameList.GetArrayCount(1)
+            If StrComp(CStr(NameList(2, i)), CStr(Name), CompareMethod.Text) = 0 Then Return i
+        Next
+        Return 0
+    End Function
+
+    Public Sub Namelist_Hightlight(ByVal Names As ListBox, ByVal Name As Object)
+        Dim Index As Integer = Names.FindStringExact(CStr(Name))
+        If Index >= 0 Then Names.SelectedIndex = Index
+    End Sub
+#End Region
 End Module

@@ -31,3 +31,26 @@ Public Class MessageBoxes
         End Using
     End Sub
 End Class
+
+Public Module Dialogs
+    ''' <summary>
+    ''' Answers an input box: types the text and presses its OK button.
+    ''' </summary>
+    Public Function Answer(ByVal Text As String) As Action(Of Form)
+        Return Sub(Dialog)
+                   For Each Box As TextBox In AllControls(Dialog).OfType(Of TextBox)()
+                       Box.Text = Text
+                   Next
+                   Dialog.AcceptButton.PerformClick()
+               End Sub
+    End Function
+
+    Private Iterator Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
+        For Each Child As Control In Parent.Controls
+            Yield Child
+            For Each Inner As Control In AllControls(Child)
+                Yield Inner
+            Next
+        Next
+    End Function
+End Module
