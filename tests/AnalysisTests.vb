@@ -43,7 +43,7 @@ Public Class AnalysisTests
     Public Sub TenGodsAndStarsOfTheChart()
         Dim Gods As New Class_God
         Gods.Compute(Chart("10/1/1949", "1430", -1))
-        Assert.Equal(New e10Gods() {e10Gods.DirectOfficer, e10Gods.Friends, e10Gods.DirectResource, e10Gods.DirectWealth}, Gods.d10GodChart4P.Skip(1).Take(4))
+        Assert.Equal({CInt(e10Gods.DirectOfficer), CInt(e10Gods.Friends), CInt(e10Gods.DirectResource), CInt(e10Gods.DirectWealth)}, Gods.d10GodChart4P.Skip(1).Take(4).Select(Function(God) CInt(God)))
         Assert.Equal(e10Gods.HurtingOfficer, Gods.d10GodChart4H(2))
         Assert.Equal(e10Gods.none, Gods.d10GodChart4H(5))
         Assert.Contains("Nobleman Star", Gods.GetAnalysisResult())
