@@ -7,6 +7,14 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
+    Public Sub MainSwitchStartsFormMain()
+        Dim Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim App As New LorvoRia.My.MyApplication
+        App.GetType().GetMethod("MyApplication_Startup", Flags).Invoke(App, {App, New ApplicationServices.StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)({"/main"}))})
+        Assert.IsType(Of Form_Main)(GetType(ApplicationServices.WindowsFormsApplicationBase).GetProperty("MainForm", Flags).GetValue(App))
+    End Sub
+
+    <Fact>
     Public Sub NameListAddsKeepsSelectsAndDeletesPeople()
         WriteNameList()
         Using Form As New Form_Main
