@@ -56,16 +56,6 @@ Public Class LifeCalendarTests
     End Sub
 
     <Fact>
-    Public Sub LifeCalendarWithoutNamesSaysSo()
-        WriteNameList()
-        Dim Boxes As New MessageBoxes
-        Using Form As New Form_CreateLifeExcelSheet
-            Boxes.Run(Sub() Form.Show())
-        End Using
-        Assert.Equal({"No name defined"}, Boxes.Texts)
-    End Sub
-
-    <Fact>
     Public Sub TenGodsOfADateAgainstTheChart()
         Dim Person As New Engine
         Dim Day As New Engine

@@ -87,14 +87,4 @@ Public Class MainFormTests
             Next
         End Using
     End Sub
-
-    <Fact>
-    Public Sub LPModuleWithoutNamesSaysSo()
-        WriteNameList()
-        Dim Boxes As New MessageBoxes
-        Using Form As New Form_LPModule
-            Boxes.Run(Sub() Form.Show())
-        End Using
-        Assert.Equal({"No name defined"}, Boxes.Texts)
-    End Sub
 End Class

@@ -1,5 +1,16 @@
 Public Class ModuleTests
     <Fact>
+    Public Sub ModulesWithoutNamesSaySo()
+        WriteNameList()
+        Dim Boxes As New MessageBoxes
+        For Each Module_ As Form In New Form() {New Form_LPModule, New Form_ParentsHealthModule, New Form_Marriage, New Form_X_FrameFinder, New Form_CreateLifeExcelSheet}
+            Boxes.Run(Sub() Module_.Show())
+            Module_.Close()
+        Next
+        Assert.Equal(Enumerable.Repeat("No name defined", 5), Boxes.Texts)
+    End Sub
+
+    <Fact>
     Public Sub ParentsHealthListsTheYearsOfDestructionOnTheResourceElement()
         WriteNameList(PersonA, PersonB)
         Dim Boxes As New MessageBoxes
