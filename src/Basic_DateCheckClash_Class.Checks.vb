@@ -47,7 +47,7 @@ Partial Public Class Basic_DateCheckClash_Class
         If mIncrementaldayrate = eIncrementalRate.eRate_Monthly Then DatePillar = 3
         Do While TestDate < StartDate.AddYears(mMaxYearToProcess)
             If TestDate >= StartDate.AddYears(YearColumn) Then YearColumn += 1
-            Dim DateText As String = TestDate.Month & "/" & TestDate.Day & "/" & TestDate.Year
+            Dim DateText As String = DateToText(TestDate)
             DateEngine.Init(DateText, "1200", 0)
             DateEngine.compute()
             For PersonIndex As Integer = 1 To mPersonIndexCount

@@ -20,7 +20,7 @@ Partial Public Class Class_FrameFinder
         Dim TestDate As Date = Date.Today
         ListofDatesToCheck.Re_Initialize()
         Do While TestDate < Date.Today.AddYears(mMaxYeartoProcess)
-            Dim DateText As String = TestDate.Month & "/" & TestDate.Day & "/" & TestDate.Year
+            Dim DateText As String = DateToText(TestDate)
             Dim Clash As Boolean = False
             DateEngine.Init(DateText, "1200", 1)
             DateEngine.compute()

@@ -450,7 +450,6 @@ Public Class Class_God
     ''' Element(2), finds the stars among the chart's stems and branches, and writes the report.
     ''' </summary>
     Public Sub Compute(ByVal EngineUsed As Engine)
-        Dim PillarNames() As String = {"Hour", "Day", "Month", "Year"}
         Dim DM As Integer = EngineUsed.Element(2)
         Dim DayBranch As Integer = EngineUsed.Element(6)
         Dim YearBranch As Integer = EngineUsed.Element(8)
@@ -464,9 +463,10 @@ Public Class Class_God
             d10GodChart4P(i) = Identify10G(DM, EngineUsed.Element(i))
             AnalyzeResult = AnalyzeResult & PillarNames(i - 1) & ": " & EngineUsed.Element_Chinese(i) & " " & Translate10GodtoString(d10GodChart4P(i)) & "   Hidden:"
             For j = 1 To 3
-                d10GodChart4H((i - 1) * 3 + j) = Identify10G(DM, EngineUsed((i - 1) * 3 + j))
-                If EngineUsed((i - 1) * 3 + j) > 0 Then
-                    AnalyzeResult = AnalyzeResult & " " & ConvertHEtoChinese(EngineUsed((i - 1) * 3 + j), Class_Enum.ePillarBranchType.Heavenly) & " " & Translate10GodtoString(d10GodChart4H((i - 1) * 3 + j))
+                Dim Hidden As Integer = EngineUsed.GetHidden_Element(j, i)
+                d10GodChart4H((i - 1) * 3 + j) = Identify10G(DM, Hidden)
+                If Hidden > 0 Then
+                    AnalyzeResult = AnalyzeResult & " " & ConvertHEtoChinese(Hidden, Class_Enum.ePillarBranchType.Heavenly) & " " & Translate10GodtoString(d10GodChart4H((i - 1) * 3 + j))
                 End If
             Next
             AnalyzeResult = AnalyzeResult & vbCrLf

@@ -55,7 +55,6 @@ Public Class Class_HV
     ''' 4) marks the hour, day, month and year pillars whose branch is void.
     ''' </summary>
     Public Sub Compute(ByVal EngineUsed As Engine)
-        Dim PillarNames() As String = {"Hour", "Day", "Month", "Year"}
         Dim Group As Integer = HeavenVoidGroupCheck(EngineUsed.Element(2), EngineUsed.Element(6))
         HeavenVoidAnalysisStr = vbCrLf & "--= Heaven Void =--" & vbCrLf
         System.Array.Clear(mHVList, 0, mHVList.Length)

@@ -30,7 +30,6 @@ Partial Public Class Class_LP
     ''' combination, EX branch clash or punishment. The predictions are read from those codes.
     ''' </summary>
     Private Sub ComputeCombinationClashes(ByVal H_Element As Integer, ByVal E_Element As Integer, ByVal EngineUsed As Engine)
-        Dim PillarNames() As String = {"Hour", "Day", "Month", "Year"}
         Dim Punishments() As ePunishmentType = {ePunishmentType.Ungrateful_Punishment, ePunishmentType.Bully_Punishment, ePunishmentType.Uncivilized_Punishment, ePunishmentType.Self_punishment, ePunishmentType.Destruction, ePunishmentType.Harm_6}
         Dim P4Infor As New List_Class
         Dim Pair, Found As String

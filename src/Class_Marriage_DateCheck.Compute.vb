@@ -53,7 +53,7 @@ Partial Public Class Class_Marriage_DateCheck
         mAnalysisResults = mAnalysisResults & vbCrLf & vbCrLf & "--== Good Days ==--" & vbCrLf
 
         Do While TestDate < Date.Today.AddYears(mMaxYearToProcess)
-            Dim DateText As String = TestDate.Month & "/" & TestDate.Day & "/" & TestDate.Year
+            Dim DateText As String = DateToText(TestDate)
             DateEngine.Init(DateText, "1200", 1)
             DateEngine.compute()
             Calendar.ReadRecord(TestDate, Record)

@@ -14,7 +14,6 @@ Public Class Class_Today
     ''' person's.
     ''' </summary>
     Public Sub compute(ByVal DateStr As String, ByVal NameList As List_Class, ByVal NameIndex As Integer)
-        Dim PillarNames() As String = {"Hour", "Day", "Month", "Year"}
         Dim Person As New Engine
         Dim Day As New Engine
         Dim Combination As New Class_Combination

@@ -92,6 +92,13 @@ Public Module Module_Shared
         Return Days
     End Function
 
+    ''' <summary>
+    ''' A date as "m/d/yyyy", whatever the culture.
+    ''' </summary>
+    Public Function DateToText(ByVal Day As Date) As String
+        Return Day.Month & "/" & Day.Day & "/" & Day.Year
+    End Function
+
     Public Function FindDaysFromStartSeasonMarker(ByVal DateStr As String) As Integer
         Return FindDaysFromSeasonMarker(CDate(DateStr), -1)
     End Function
@@ -103,6 +110,10 @@ Public Module Module_Shared
         eElementNatureType.Metal, eElementNatureType.Metal, eElementNatureType.Earth, eElementNatureType.Water}
     Private ReadOnly Colours() As String = {"Green, Teal", "Red, Orange, Purple", "Yellow, Beige, Brown", "White, Gold, Silver, Grey", "Black, Blue"}
     Private ReadOnly AnimalNames() As String = {"Rat", "Ox", "Tiger", "Rabbit", "Dragon", "Snake", "Horse", "Goat", "Monkey", "Rooster", "Dog", "Pig"}
+    ''' <summary>
+    ''' Names of pillars 1 to 4, at indexes 0 to 3.
+    ''' </summary>
+    Public ReadOnly PillarNames() As String = {"Hour", "Day", "Month", "Year"}
     Private Const AnimalChinese As String = "鼠牛虎兔龙蛇马羊猴鸡狗猪"
     Private ReadOnly NameList_File_Path As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "NameList.txt")
     Private ReadOnly TodayList_File_Path As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TodayList.txt")
@@ -196,6 +207,8 @@ Public Module Module_Shared
 #End Region
 
 #Region "Ten gods of a date"
+    Private ReadOnly TenGods As New Class_God
+
     Public Function Get_HiddenElement(ByVal EngineUsed As Engine, ByVal BranchIndex As Integer, ByVal HiddenIndex As Integer) As Integer
         Return CInt(Get_HiddenStem(EngineUsed.Element(BranchIndex))(1, HiddenIndex))
     End Function
@@ -204,16 +217,16 @@ Public Module Module_Shared
     ''' The ten god of the date's stem Element(Index) against the person's day master.
     ''' </summary>
     Public Function Get10Gods(ByVal Person As Engine, ByVal DateUsed As Engine, ByVal Index As Integer, ByVal Language As eLanguageType) As String
-        Return Translate10God(New Class_God().Identify10G(Person.Element(2), DateUsed.Element(Index)), Language)
+        Return Translate10God(TenGods.Identify10G(Person.Element(2), DateUsed.Element(Index)), Language)
     End Function
 
     Public Function Get10GodsHidden(ByVal Person As Engine, ByVal DateUsed As Engine, ByVal BranchIndex As Integer, ByVal HiddenIndex As Integer, ByVal Language As eLanguageType) As String
-        Return Translate10God(New Class_God().Identify10G(Person.Element(2), Get_HiddenElement(DateUsed, BranchIndex, HiddenIndex)), Language)
+        Return Translate10God(TenGods.Identify10G(Person.Element(2), Get_HiddenElement(DateUsed, BranchIndex, HiddenIndex)), Language)
     End Function
 
     Private Function Translate10God(ByVal God As e10Gods, ByVal Language As eLanguageType) As String
-        If Language = eLanguageType.eLanguageType_Chinese Then Return New Class_God().Translate10GodtoChineseString(God)
-        Return New Class_God().Translate10GodtoString(God)
+        If Language = eLanguageType.eLanguageType_Chinese Then Return TenGods.Translate10GodtoChineseString(God)
+        Return TenGods.Translate10GodtoString(God)
     End Function
 #End Region
 
