@@ -1,11 +1,4 @@
 Public Class AnalysisTests
-    Private Shared Function Chart(ByVal DOB As String, ByVal TOB As String, ByVal Gender As Integer) As Engine
-        Dim Result As New Engine
-        Result.Init("", DOB, TOB, Gender)
-        Result.compute()
-        Return Result
-    End Function
-
     <Fact>
     Public Sub BirthDestroyCycleNamesHowAStandsToB()
         Assert.Equal(eBirthDestroy.BirthElement, BirthDestroyCycle(eElementNatureType.Wood, eElementNatureType.Water))

@@ -1,11 +1,4 @@
 Public Class EngineTests
-    Private Shared Function Chart(ByVal DOB As String, ByVal TOB As String, ByVal Gender As Integer) As Engine
-        Dim Result As New Engine
-        Result.Init("", DOB, TOB, Gender)
-        Result.compute()
-        Return Result
-    End Function
-
     Private Shared Function Pillar(ByVal Stem As Integer, ByVal Branch As Integer) As String
         Return ConvertHEtoChinese(Stem, ePillarBranchType.Heavenly) & ConvertHEtoChinese(Branch, ePillarBranchType.Earthly)
     End Function

@@ -57,12 +57,8 @@ Public Class LifeCalendarTests
 
     <Fact>
     Public Sub TenGodsOfADateAgainstTheChart()
-        Dim Person As New Engine
-        Dim Day As New Engine
-        Person.Init("", "10/1/1949", "1430", -1)
-        Person.compute()
-        Day.Init("2/10/2024", "1200", 1)
-        Day.compute()
+        Dim Person As Engine = Chart("10/1/1949", "1430", -1)
+        Dim Day As Engine = Chart("2/10/2024", "1200", 1)
         ' 甲 against 甲 day master, 丙 month stem; 辰 holds 戊 乙 癸.
         Assert.Equal("比肩", Get10Gods(Person, Day, 2, eLanguageType.eLanguageType_Chinese))
         Assert.Equal("EG", Get10Gods(Person, Day, 3, eLanguageType.eLanguageType_English))

@@ -142,9 +142,7 @@ Public Class ModuleTests
 
     <Fact>
     Public Sub FrameFinderKeepsDaysThatCompleteTheFrame()
-        Dim Person As New Engine
-        Person.Init("", "10/1/1949", "1430", -1)
-        Person.compute()
+        Dim Person As Engine = Chart("10/1/1949", "1430", -1)
         Dim Finder As New Class_FrameFinder
         ' 子 is in the chart: a 申 or 辰 day completes the water frame with it only when both are
         ' there, and a 亥 or 丑 day completes 亥子丑 with the 丑 year.
@@ -152,10 +150,7 @@ Public Class ModuleTests
         Finder.Compute(Person)
         Assert.NotEqual(0.0, Finder.GetDayCount(1))
         For i As Integer = 1 To Finder.GetDayCount(1)
-            Dim Day As New Engine
-            Day.Init(Finder.GetDateString(1, i), "1200", 1)
-            Day.compute()
-            Assert.Equal(12, Day.Element(6))
+            Assert.Equal(12, Chart(Finder.GetDateString(1, i), "1200", 1).Element(6))
             Assert.Equal("3HUI Water", Finder.GetDateFrameType(1, i))
         Next
     End Sub
