@@ -529,7 +529,7 @@ Partial Public Class Basic_DateCheckClash_Class
     ''' and no removal of duplicates.
     ''' </summary>
     Private Sub ConsolidateClashDates()
-        mAnalysisResults = "-===== List of Clash Dates ====-"
+        mAnalysisResults = "-===== List of Clash Dates ====-" & vbCrLf
         For Index3 As Integer = 1 To cMAX_PUNISHMENT_TO_HANDLE
             For Index1 As Integer = 1 To mMaxYearToProcess
                 For Index2 As Integer = 1 To ListofClashDays(Index3).GetArrayCount(Index1)

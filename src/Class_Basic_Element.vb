@@ -23,6 +23,7 @@ Public Class Class_Basic_Element
 
         For i As Integer = 1 To 8
             mChart4PElementNature(i) = -1
+            mChart4OriginalP_HEfmt(i) = -1
         Next
         For i As Integer = 1 To 12
             mChart4OriginalHiddenElement(i) = -1

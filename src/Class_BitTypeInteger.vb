@@ -1,6 +1,6 @@
 ''' <summary>
-''' Wraps an Integer for bit operations. Bit masks come from 2 ^ Bit, a Double, and rely on implicit
-''' conversion back to Integer.
+''' Wraps an Integer for bit operations. SetBit, ClrBit and ToggleBit take their masks from 1 << Bit,
+''' an Integer, so bit 31 is the sign bit; isBitSet compares against 2 ^ Bit, a Double.
 ''' </summary>
 Public Class Class_BitTypeInteger
 
@@ -73,12 +73,12 @@ Public Class Class_BitTypeInteger
     End Sub
 
     Public Sub SetBit(ByVal Bit As Byte)
-        data = data Or (2 ^ Bit)
+        data = data Or (1 << Bit)
     End Sub
 
     Public Sub ClrBit(ByVal Bit As Byte)
         'AND inversed bit mask with data
-        data = data And Not (2 ^ Bit)
+        data = data And Not (1 << Bit)
     End Sub
 
     Public Function isBitSet(ByVal Bit As Byte) As Boolean
@@ -92,7 +92,7 @@ Public Class Class_BitTypeInteger
 
     Public Sub ToggleBit(ByVal Bit As Byte)
         'XOR bit mask with data
-        data = data Xor (2 ^ Bit)
+        data = data Xor (1 << Bit)
     End Sub
 
     Public Sub ShiftLeft(ByVal bit As Byte)

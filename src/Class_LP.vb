@@ -346,7 +346,7 @@ Partial Public Class Class_LP
         If hasDayHC And hasDayEC Then
             mAnalysisStr = mAnalysisStr & "(Day) H&E combined - Sure result in relationships, marriage or affair. " & vbCrLf & _
                 " If married, advise person to go into partnership to " & _
-                " prevent the affair from happening."
+                " prevent the affair from happening." & vbCrLf
         End If
 
 

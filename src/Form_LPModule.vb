@@ -45,10 +45,10 @@ Public Class Form_LPModule
 
         Dim i As Integer
 
+        Me.List_YearPeriod.Items.Clear()
         If mYearList.GetArrayCount(Me.List_LuckPeriod.SelectedIndex + 1) = 0 Then
             Exit Sub
         End If
-        Me.List_YearPeriod.Items.Clear()
         For i = 1 To mYearList.GetArrayCount(Me.List_LuckPeriod.SelectedIndex + 1)
             Me.List_YearPeriod.Items.Add(mYearList.Item(Me.List_LuckPeriod.SelectedIndex + 1, i))
         Next i
