@@ -103,7 +103,7 @@ Partial Public Class Class_Basic_Engine
         ElseIf LP_type = Class_Enum.eLuckPillarParameterType.Earthly Then
             Get_LuckPillar_Parameter = lpb(indexnumber - 1)
         ElseIf LP_type = Class_Enum.eLuckPillarParameterType.MaxCount Then
-            Get_LuckPillar_Parameter = 9
+            Get_LuckPillar_Parameter = 10
         End If
     End Function
     ''' <summary>
@@ -295,7 +295,7 @@ Partial Public Class Class_Basic_Engine
             Case 8
                 safe_startvalue = 11
             Case 10
-                safe_startvalue = 7
+                safe_startvalue = 8
         End Select
         If H_Element = 1 Or H_Element = 3 Or H_Element = 5 Or H_Element = 7 Or H_Element = 9 Then
             Select Case (E_Element + safe_startvalue) Mod 12

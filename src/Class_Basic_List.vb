@@ -134,8 +134,8 @@ Public Class Class_Basic_List
         Dim safeRow As Double
         If ListColumn = 0 Or ListRow = 0 Then Exit Sub
         If ListColumn > mCurColumn Or ListRow > mCurRow Then Exit Sub
-        ' Removing the only item of any column resets the whole list, every column included.
-        If GetArrayCount(ListColumn) = 1 Then
+        ' Removing the only item of the only column resets the whole list.
+        If GetArrayCount(ListColumn) = 1 And mCurColumn = 1 Then
             Re_Initialize()
             Exit Sub
         End If
@@ -163,10 +163,13 @@ Public Class Class_Basic_List
         Dim savevariant As Object
         For col = 1.0 To mCurColumn
             For i = 1.0 To GetArrayCount(col)
+                ' The loop ends are read once, so rows that deletions blanked are left out here.
+                If i > GetArrayCount(col) Then Exit For
                 If Me.GetArrayCount(col) > 0 Then
                     savevariant = Me(col, i)
                 End If
                 For j = i + 1.0 To GetArrayCount(col)
+                    If j > GetArrayCount(col) Then Exit For
                     ' Items are compared by their text form, so 1 and "1" count as duplicates.
                     If (StrComp(Convert.ToString(savevariant), Me(col, j).ToString) = 0) Then
                         Me.DeleteArrayItem(col, j)

@@ -76,6 +76,8 @@ Public Class Class_Binary10kCalendarModule
             MsgBox("Calendar Binary File Missing!", MsgBoxStyle.Critical, "Critical Error")
             Return False
         End If
+        ' Dates before the first record fall in the header, which holds no records.
+        If OffSet2(Ref_Date) < Fileheader_size Then Return False
 
 
         Dim mFileStream1 As System.IO.FileStream = New System.IO.FileStream(datafilenamepath, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
@@ -84,13 +86,16 @@ Public Class Class_Binary10kCalendarModule
         mFileStream1.Read(databuffer, 0, 1)
 
         If (CheckVersion(databuffer(0))) Then
-            ' The result counts records, not bytes. For example, 1912-02-20 13:00 is 2 days past
-            ' the reference, so the record starts at byte (2 + 200) * 10 = 2020.
+            ' The result counts records, not bytes. For example, 1912-02-20 at any time is 1 day
+            ' past the first record's date, so the record starts at byte (1 + 200) * 10 = 2010.
             mFileStream1.Seek(OffSet2(Ref_Date) * databuffersize, IO.SeekOrigin.Begin)
-            mFileStream1.Read(databuffer, 0, databuffersize)
+            Dim BytesRead As Integer = mFileStream1.Read(databuffer, 0, databuffersize)
             mFileStream1.Close()
             System.Windows.Forms.Application.DoEvents()
+            ' A date past the last record reads short and has no record.
+            If BytesRead < databuffersize Then Return False
         Else
+            mFileStream1.Close()
             MsgBox("Data file version mismatched, inaccurate reading may occur. Process terminated")
             Return False
         End If
@@ -113,10 +118,11 @@ Public Class Class_Binary10kCalendarModule
             mFileStream1.Close()
         End If
 
-        Dim mFileStream As System.IO.FileStream = New System.IO.FileStream(Binaryoutputfile_FullPath, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.Read)
-
-        ' Must run before the write because it fills the shared databuffer.
+        ' Must run before the write because it fills the shared databuffer, and before the file is
+        ' opened so that a record it cannot encode leaves no stream open.
         data_encode(Record)
+
+        Dim mFileStream As System.IO.FileStream = New System.IO.FileStream(Binaryoutputfile_FullPath, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.Read)
 
         ' Seeking past the end and writing extends the file.
         mFileStream.Seek(OffSet2(Ref_Date) * databuffersize, IO.SeekOrigin.Begin)
@@ -297,14 +303,12 @@ Public Class Class_Binary10kCalendarModule
     End Sub
 
     Private Function OffSet2(ByVal Date1 As DateTime) As Double
-        Dim Date2 As New DateTime(1912, 2, 18, 12, 14, 0)
-        Dim span As TimeSpan = Date1.Subtract(Date2)
+        Dim Date2 As New DateTime(1912, 2, 19)
+        Dim span As TimeSpan = Date1.Date.Subtract(Date2)
 
-        ' Days truncates toward zero against the 12:14 reference time, so the time of day can
-        ' shift the slot. Dates before the reference map to the same slot as dates the same
-        ' distance after it.
+        ' Whole days from the first record's date, so the time of day does not shift the slot.
+        ' Dates before it give slots below the header size, one slot each.
         OffSet2 = span.Days
-        If OffSet2 < 0 Then OffSet2 = OffSet2 * -1
         OffSet2 += Fileheader_size
     End Function
 
@@ -321,7 +325,7 @@ Public Class Class_Binary10kCalendarModule
         mFileStream1.Seek(0, IO.SeekOrigin.Begin)
         ' This writes into databuffer(0), so it must not run between data_encode and a write.
         mFileStream1.Read(databuffer, 0, 1)
-
+        mFileStream1.Close()
 
         If Not CheckVersion(databuffer(0)) Then
             MsgBox("Data file version mismatched, inaccurate reading may occur. Process terminated")

@@ -255,7 +255,7 @@ Public Class Class_Combination
             Case Class_Enum.eElementNatureType.Earth
                 If month = 6 Or month = 7 Or month = 8 Then Return True
             Case Class_Enum.eElementNatureType.Fire
-                If month = 6 Or month = 7 Or month = 8 Or month = 3 Or month = 4 Or month = 5 Then Return False
+                If month = 6 Or month = 7 Or month = 8 Or month = 3 Or month = 4 Or month = 5 Then Return True
             Case Class_Enum.eElementNatureType.Wood
                 If month = 12 Or month = 1 Or month = 2 Or month = 3 Or month = 4 Or month = 5 Then Return True
             Case Class_Enum.eElementNatureType.Water

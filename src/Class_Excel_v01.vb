@@ -75,16 +75,18 @@ Public Class Class_Excel_v01
     End Function
 
     ''' <summary>
-    ''' This always starts a fresh Excel instance and leaves flag_ExcelApplicationLoaded unchanged,
-    ''' so TerminateExcel does not quit this one.
+    ''' This always starts a fresh Excel instance, quitting any earlier one first, and
+    ''' TerminateExcel quits it.
     ''' </summary>
     Public Sub CreateNewExcel()
+        If flag_ExcelApplicationLoaded = True Then excelapp.Quit()
         ' Create Excel object called excelapp.
         excelapp = New Excel.Application    'new line to open excel application
         If excelapp Is Nothing Then
             Console.WriteLine("Error: Excel cannot start")
             Exit Sub
         End If
+        flag_ExcelApplicationLoaded = True
 
 
         ' Any file already at the path is deleted now; nothing is written there until

@@ -67,7 +67,7 @@ Public Class Class_Favourable
         For i = 1 To 12 ' hidden ke
             Dim PillarElement As Class_Enum.eElementNatureType
             PillarElement = Get_ElementNature(EngineUsed(i), Class_Enum.ePillarBranchType.Heavenly)
-            MainElementCount(PillarElement) = MainElementCount(PillarElement) + 1
+            HiddenElementCount(PillarElement) = HiddenElementCount(PillarElement) + 1
         Next
 
         ' Totals are rebuilt from the other two arrays, so those must be filled first.

@@ -182,9 +182,10 @@ Public Class Class_God
     Public Function isHeavenlyVirtueNoble(ByVal month As Integer, ByVal Element As Integer, ByVal PillarType As Class_Enum.ePillarBranchType) As Boolean
         'Month Pillar Branch Only
         isHeavenlyVirtueNoble = False
-        ' PillarType picks the table. Months 4, 7 and 10 can only match an earthly Element, and
-        ' the other nine months can only match a heavenly one. Any other PillarType returns False.
+        ' PillarType picks the table. Months 1, 4, 7 and 10 can only match an earthly Element, and
+        ' the other eight months can only match a heavenly one. Any other PillarType returns False.
         If PillarType = Class_Enum.ePillarBranchType.Earthly Then
+            If month = 1 And Element = 6 Then isHeavenlyVirtueNoble = True
             If month = 4 And Element = 9 Then isHeavenlyVirtueNoble = True
             If month = 7 And Element = 12 Then isHeavenlyVirtueNoble = True
             If month = 10 And Element = 3 Then isHeavenlyVirtueNoble = True
@@ -196,7 +197,6 @@ Public Class Class_God
             If month = 9 And Element = 10 Then isHeavenlyVirtueNoble = True
             If month = 11 And Element = 3 Then isHeavenlyVirtueNoble = True
             If month = 12 And Element = 2 Then isHeavenlyVirtueNoble = True
-            If month = 1 And Element = 4 Then isHeavenlyVirtueNoble = True
             If month = 2 And Element = 7 Then isHeavenlyVirtueNoble = True
         End If
         Exit Function
@@ -309,20 +309,21 @@ Public Class Class_God
     End Function
 
     ''' <summary>
-    ''' Only the day stem is checked, with one branch for odd stems and two for even stems.
+    ''' Only the day stem is checked, with one branch for each stem. Stems 3 and 5 share branch 6,
+    ''' and stems 4 and 6 share branch 7.
     ''' </summary>
     Public Function isProsperityStar(ByVal Day As Integer, ByVal Element As Integer) As Boolean
         isProsperityStar = False
-        If Day = 1 And Element = 4 Then isProsperityStar = True
-        If Day = 2 And (Element = 3 Or Element = 5) Then isProsperityStar = True
-        If (Day = 3 Or Day = 5) And Element = 7 Then isProsperityStar = True
-        If Day = 4 And (Element = 6 Or Element = 8) Then isProsperityStar = True
-        If Day = 5 And Element = 7 Then isProsperityStar = True
-        If Day = 6 And (Element = 6 Or Element = 8) Then isProsperityStar = True
-        If Day = 7 And Element = 10 Then isProsperityStar = True
-        If Day = 8 And (Element = 9 Or Element = 11) Then isProsperityStar = True
-        If Day = 9 And Element = 1 Then isProsperityStar = True
-        If Day = 10 And (Element = 12 Or Element = 2) Then isProsperityStar = True
+        If Day = 1 And Element = 3 Then isProsperityStar = True
+        If Day = 2 And Element = 4 Then isProsperityStar = True
+        If (Day = 3 Or Day = 5) And Element = 6 Then isProsperityStar = True
+        If Day = 4 And Element = 7 Then isProsperityStar = True
+        If Day = 5 And Element = 6 Then isProsperityStar = True
+        If Day = 6 And Element = 7 Then isProsperityStar = True
+        If Day = 7 And Element = 9 Then isProsperityStar = True
+        If Day = 8 And Element = 10 Then isProsperityStar = True
+        If Day = 9 And Element = 12 Then isProsperityStar = True
+        If Day = 10 And Element = 1 Then isProsperityStar = True
     End Function
 
     ''' <summary>

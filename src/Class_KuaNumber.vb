@@ -155,10 +155,11 @@ End Structure
             'if we are in the first months of the year
             'subtract 1 from the year calculated
             If mMonth >= 1 And mMonth <= 3 Then
-                ' Only OffsetYear moves January to March back one year. The second pass in Compute
-                ' uses DoNotOffSetYear, so the sum is not lowered twice.
+                ' Only OffsetYear moves January to March back one year, and a year ending in 00 goes
+                ' back to 99. The second pass in Compute uses DoNotOffSetYear, so the sum is not
+                ' lowered twice.
                 If offset = eOffSetYear.OffsetYear Then
-                    t = t - 1
+                    t = (t + 99) Mod 100
                 End If
             End If
             result2 = Trim(Str(t))

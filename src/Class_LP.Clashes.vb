@@ -45,17 +45,20 @@ Partial Public Class Class_LP
                 Found = Found & "HX " & Pair & " clash" & vbCrLf
             End If
             Pair = ConvertHEtoChinese(E_Element, ePillarBranchType.Earthly) & " / " & ConvertHEtoChinese(Branch, ePillarBranchType.Earthly)
-            If Earthly_CombinationResultantElementType_6HE_2COMBO(E_Element, Branch, EngineUsed) <> 0 Or Earthly_CombinationResultantElementType_3HE_2COMBO(E_Element, Branch) <> 0 Then
-                Found = Found & "EC " & Pair & " combine" & vbCrLf
-            End If
-            If Heavenly_Earthly_Clash_2Combo(E_Element, Branch, ePillarBranchType.Earthly) Then
-                Found = Found & "EX " & Pair & " clash" & vbCrLf
-            End If
-            For Each Punishment As ePunishmentType In Punishments
-                If Three_Persecuting_Clashes_2Combo(Punishment, E_Element, Branch) Then
-                    Found = Found & "EX " & Pair & " " & Punishment.ToString().Replace("_", " ") & vbCrLf
+            ' A chart whose date the calendar does not hold has no branches (-1) to check.
+            If E_Element >= 0 And Branch >= 0 Then
+                If Earthly_CombinationResultantElementType_6HE_2COMBO(E_Element, Branch, EngineUsed) <> 0 Or Earthly_CombinationResultantElementType_3HE_2COMBO(E_Element, Branch) <> 0 Then
+                    Found = Found & "EC " & Pair & " combine" & vbCrLf
                 End If
-            Next
+                If Heavenly_Earthly_Clash_2Combo(E_Element, Branch, ePillarBranchType.Earthly) Then
+                    Found = Found & "EX " & Pair & " clash" & vbCrLf
+                End If
+                For Each Punishment As ePunishmentType In Punishments
+                    If Three_Persecuting_Clashes_2Combo(Punishment, E_Element, Branch) Then
+                        Found = Found & "EX " & Pair & " " & Punishment.ToString().Replace("_", " ") & vbCrLf
+                    End If
+                Next
+            End If
             For Each Code As String In Split(Found, vbCrLf)
                 If Code <> "" Then
                     P4Infor(p) = Code

@@ -363,7 +363,9 @@ Public Class Class_Season
         End If
 
         ' The hidden stems of the house-of-life branch are each classed against the Day Master.
-        ' Either wealth god makes the loop write the wealth line.
+        ' Either wealth god makes the loop write the wealth line, so both flags start cleared.
+        Cn_MonthAnd10g = False
+        HOL_GodClash = False
         TempArray_List_Class = Module_Shared.Get_HiddenStem(EngineUsed.getHouseofLifeConception(1, 2))
         For Cn = 1 To TempArray_List_Class.GetArrayCount(1)
             If Ccs.Identify10G(EngineUsed.Element(2), _
@@ -563,40 +565,40 @@ Public Class Class_Season
         End If
 
 
-        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eDayPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Birth Then
+        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHourPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Birth Then
             SeasonAnalysisStr = SeasonAnalysisStr & vbCrLf & "(Hour)  Have Fillial Children, Support from children at old age"
         End If
-        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eDayPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Bath Then
+        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHourPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Bath Then
             SeasonAnalysisStr = SeasonAnalysisStr & vbCrLf & "(Hour)  Unheaval at old age, Loneliness, Seperated from children"
         End If
-        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eDayPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Attire Then
+        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHourPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Attire Then
             SeasonAnalysisStr = SeasonAnalysisStr & vbCrLf & "(Hour)  Children will excel, Enjoy old age"
         End If
-        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eDayPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Coming_of_Age Then
+        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHourPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Coming_of_Age Then
             SeasonAnalysisStr = SeasonAnalysisStr & vbCrLf & "(Hour)  Peaceful life at old age, receive support from children"
         End If
-        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eDayPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Prosperity_Peak Then
+        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHourPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Prosperity_Peak Then
             SeasonAnalysisStr = SeasonAnalysisStr & vbCrLf & "(Hour)  Good and strong character, Produce children with strong character"
         End If
-        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eDayPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Ageing Then
+        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHourPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Ageing Then
             SeasonAnalysisStr = SeasonAnalysisStr & vbCrLf & "(Hour)  Not close to children, child are weak and sickly"
         End If
-        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eDayPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Sickness Then
+        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHourPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Sickness Then
             SeasonAnalysisStr = SeasonAnalysisStr & vbCrLf & "(Hour)  Sickly at old age, Problematic at old age"
         End If
-        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eDayPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Death Then
+        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHourPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Death Then
             SeasonAnalysisStr = SeasonAnalysisStr & vbCrLf & "(Hour)  Not cloes to Off-Springs, Difficulty to conceive"
         End If
-        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eDayPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Grave Then
+        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHourPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Grave Then
             SeasonAnalysisStr = SeasonAnalysisStr & vbCrLf & "(Hour)  Life will be smooth at old age, not close to off-springs"
         End If
-        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eDayPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Repose Then
+        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHourPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Repose Then
             SeasonAnalysisStr = SeasonAnalysisStr & vbCrLf & "(Hour)  More subtle at old age, Unable to nurture strict discipline on off-spring"
         End If
-        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eDayPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Conception Then
+        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHourPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Conception Then
             SeasonAnalysisStr = SeasonAnalysisStr & vbCrLf & "(Hour)  Children unable to take over assets, Sexual desire-woman high probability to conceive"
         End If
-        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eDayPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Nurture Then
+        If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHourPillar) = Class_Enum.eLifeCycleofTenHeavenlyStem.Nurture Then
             SeasonAnalysisStr = SeasonAnalysisStr & vbCrLf & "(Hour)  Children will be filial. Receive attention from children at old age"
         End If
     End Sub

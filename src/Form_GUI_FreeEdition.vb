@@ -17,11 +17,16 @@ Public Class Form_GUI_FreeEdition
     Private LuckImages(2, 12) As Bitmap
 
     ''' <summary>
-    ''' Draws a chart from an engine that has already been computed. Since the image arrays are
-    ''' fields, a slot whose value matches no case keeps the bitmap from the previous chart, or
-    ''' Nothing on the first call.
+    ''' Draws a chart from an engine that has already been computed. The previous chart's bitmaps
+    ''' are released first, so a slot whose value matches no case stays empty.
     ''' </summary>
     Public Sub InitForm(ByVal EngineUsed As Engine)
+        For Each OldImage As Bitmap In Images.Concat(HidImages).Concat(LuckImages.Cast(Of Bitmap))
+            If OldImage IsNot Nothing Then OldImage.Dispose()
+        Next
+        Array.Clear(Images, 0, Images.Length)
+        Array.Clear(HidImages, 0, HidImages.Length)
+        Array.Clear(LuckImages, 0, LuckImages.Length)
 
         Label_PersonName.Text = "Name: " & EngineUsed.mName
         ' Only 1 is labelled male; every other value, including the -1 passed for female, is
@@ -546,8 +551,8 @@ Public Class Form_GUI_FreeEdition
                 Dim mtempValue As Double
                 ' Val reads the four digits as one number; for example, "0930" gives 930.
                 mtempValue = Val(TextBox_TOB.Text)
-                ' Both 0 and 2400 are accepted, and only this whole number is checked.
-                If mtempValue < 0 Or mtempValue > 2400 Then
+                ' Times run from 0000 to 2359, with minutes up to 59.
+                If mtempValue < 0 Or mtempValue > 2359 Or mtempValue Mod 100 > 59 Then
                     mDebugString = "Incorrect Time"
                 End If
 

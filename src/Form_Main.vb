@@ -73,6 +73,7 @@ Public Class Form_Main
         My_Kua.Compute(My_Engine)
         My_God.Compute(My_Engine)
         My_HV.Compute(My_Engine)
+        My_LP.Compute_LuckPllar(My_Engine)
 
         Summary.Text = My_Season.GetAnalysisResult()
         Summary.Text = Summary.Text & My_Favourable.GetAnalysisResult()

@@ -24,6 +24,8 @@ Public Class AnalysisTests
         Dim Autumn As New Class_Season
         Autumn.Compute(Chart("10/1/1949", "1430", -1))
         Assert.Equal(CInt(eStrength.VeryWeak), Autumn.GetDMeStrength())
+        ' The hour line reads the hour pillar's stage: 甲 is at Grave in 未.
+        Assert.Contains("(Hour)  Life will be smooth at old age", Autumn.GetAnalysisResult())
         ' 甲 born in 寅 month, 6 days after 立春 where Earth rules: Wood destroys it, in season.
         Dim Spring As New Class_Season
         Spring.Compute(Chart("2/10/2024", "0830", 1))
@@ -40,6 +42,30 @@ Public Class AnalysisTests
         Assert.Equal(e10Gods.HurtingOfficer, Gods.d10GodChart4H(2))
         Assert.Equal(e10Gods.none, Gods.d10GodChart4H(5))
         Assert.Contains("Nobleman Star", Gods.GetAnalysisResult())
+        ' 甲 prospers in 寅; a 子 month's heavenly virtue is the branch 巳.
+        Gods.Compute(Chart("2/10/2024", "0830", 1))
+        Assert.Contains("Prosperity Star", Gods.GetAnalysisResult())
+        Assert.True(Gods.isHeavenlyVirtueNoble(1, 6, ePillarBranchType.Earthly))
+        Assert.False(Gods.isHeavenlyVirtueNoble(1, 4, ePillarBranchType.Heavenly))
+    End Sub
+
+    <Fact>
+    Public Sub ElementCountsKeepMainAndHiddenStemsApart()
+        Dim Person As Engine = Chart("10/1/1949", "1430", -1)
+        Dim Season As New Class_Season
+        Season.Compute(Person)
+        Dim Counts As New Class_Favourable
+        Counts.Compute(Person, Season)
+        ' Stems 辛 甲 癸 己 and hidden stems 己丁乙 癸 辛 己癸辛.
+        Assert.Equal({1, 2, 3}, {Counts.GetElementCount(eElementNatureType.Metal, ePillarType.Main), Counts.GetElementCount(eElementNatureType.Metal, ePillarType.Hidden), Counts.GetElementCount(eElementNatureType.Metal, ePillarType.Total)})
+    End Sub
+
+    <Fact>
+    Public Sub KuaNumberCountsEarlyMonthsInThePreviousYear()
+        ' February 2000 counts as 1999: 9 + 9 = 18, 1 + 8 = 9, and a man's Kua is 10 - 9.
+        Dim Kua As New Class_Kua
+        Kua.Compute(Chart("2/1/2000", "1200", 1))
+        Assert.Contains("Kua Number: 1" & vbCrLf, Kua.GetAnalysisResult())
     End Sub
 
     <Fact>

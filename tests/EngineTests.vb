@@ -12,6 +12,16 @@ Public Class EngineTests
         Assert.True(Calendar.ReadRecord(#2/10/2024#, Record))
         Assert.Equal({"甲辰", "丙寅", "甲辰"}, {Pillar(Record.dayS, Record.dayB), Pillar(Record.monthS, Record.monthB), Pillar(Record.yearS, Record.yearB)})
         Assert.Equal("1/1/2024", Record.Lunardate)
+        ' The time of day does not move a date to the next record.
+        Assert.True(Calendar.ReadRecord(#2/10/2024 1:00:00 PM#, Record))
+        Assert.Equal("甲辰", Pillar(Record.dayS, Record.dayB))
+        ' Dates before the first record and past the last have none.
+        Assert.False(Calendar.ReadRecord(#1/15/1912#, Record))
+        Assert.False(Calendar.ReadRecord(#1/1/2050#, Record))
+        ' The file is closed again after each look.
+        Assert.True(Calendar.isExists(PC_Binary10kData_File_Path))
+        Using Alone As New IO.FileStream(PC_Binary10kData_File_Path, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+        End Using
     End Sub
 
     <Fact>
@@ -21,6 +31,29 @@ Public Class EngineTests
         Assert.Equal("甲子", Pillar(Chart("10/1/1949", "0030", 1).Element(1), Chart("10/1/1949", "0030", 1).Element(5)))
         Assert.Equal("丙子", Pillar(Chart("10/1/1949", "2330", 1).Element(1), Chart("10/1/1949", "2330", 1).Element(5)))
         Assert.Equal("辛未", Pillar(Chart("10/1/1949", "14:30:00", 1).Element(1), Chart("10/1/1949", "14:30:00", 1).Element(5)))
+    End Sub
+
+    <Fact>
+    Public Sub LifeStagesFollowEachDayMastersCycle()
+        ' 癸 is born in 卯: a 癸酉 day with a 卯 hour.
+        Assert.Equal(eLifeCycleofTenHeavenlyStem.Birth, Chart("10/10/1949", "0600", 1).getLIfeCycleStage(ePillarLocation.eHourPillar))
+    End Sub
+
+    <Fact>
+    Public Sub ListDeletesOneItemAndRemovesDuplicates()
+        Dim List As New List_Class
+        List(1.0) = "A"
+        List(2.0) = "B"
+        List.DeleteArrayItem(1, 1)
+        Assert.Equal(0.0, List.GetArrayCount(1))
+        Assert.Equal("B", List(2, 1))
+        Dim Same As New List_Class
+        Same(1.0) = "A"
+        Same(1.0) = "A"
+        Same(1.0) = "A"
+        Same.RemoveDuplicateItems()
+        Assert.Equal(1.0, Same.GetArrayCount(1))
+        Assert.Equal("A", Same(1, 1))
     End Sub
 
     <Fact>

@@ -36,6 +36,10 @@ Public Class FreeEditionTests
             Assert.Empty(PlotChart(Form, "Person B", "2/10/2024", "0830", False))
             Assert.Equal("Name: Person B   (Male)", Form.Label_PersonName.Text)
             Assert.Equal("DOB: 2/10/2024, 0830HRS", Form.Label_DOB.Text)
+            ' 辰 holds three hidden stems, Person A's 子 day only one: its other slots are empty.
+            Assert.NotNull(Form.Hid_Day_PicBox2.Image)
+            PlotChart(Form, "Person A", "10/1/1949", "1430", True)
+            Assert.Null(Form.Hid_Day_PicBox2.Image)
         End Using
     End Sub
 

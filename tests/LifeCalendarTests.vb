@@ -18,13 +18,29 @@ Public Class LifeCalendarTests
     <Fact>
     Public Sub PrepareLifeCalendarFillsTheWorkbook()
         WriteNameList(PersonA)
+        Dim Workbook As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sample.xls")
+        Dim Template As String = IO.File.ReadAllText(Workbook)
+        ' Dates are still typed month/day/year where the short date is written with dashes.
+        Dim Dashes As Globalization.CultureInfo = Globalization.CultureInfo.GetCultureInfo("en-US").Clone()
+        Dashes.DateTimeFormat.ShortDatePattern = "MM-dd-yyyy"
+        Dashes.DateTimeFormat.DateSeparator = "-"
+        Dim Kept As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim Boxes As New MessageBoxes
         Using Form As New Form_CreateLifeExcelSheet
             Form.Show()
+            Boxes.Run(Sub() Form.Button_CreateLifeExcelSheet.PerformClick())
+            Assert.Equal({"Please make a selection"}, Boxes.Texts)
+            Assert.Equal(Template, IO.File.ReadAllText(Workbook))
             Form.List_NameList.SelectedIndex = 0
-            Form.Button_CreateLifeExcelSheet.PerformClick()
+            Threading.Thread.CurrentThread.CurrentCulture = Dashes
+            Try
+                Form.Button_CreateLifeExcelSheet.PerformClick()
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = Kept
+            End Try
             Assert.True(Form.IsDisposed)
         End Using
-        Dim Sheets = ReadWorkbook(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sample.xls"))
+        Dim Sheets = ReadWorkbook(Workbook)
         Assert.Equal(10, Sheets.Count)
         Dim Main = Sheets(1)
         ' Stems in row 3 and branches in row 6, columns 2, 5, 8 and 11: 辛未 甲子 癸酉 己丑.

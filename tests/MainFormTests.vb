@@ -47,7 +47,7 @@ Public Class MainFormTests
                                         "辛" & vbTab & "甲" & vbTab & "癸" & vbTab & "己" & vbCrLf & "未" & vbTab & "子" & vbTab & "酉" & vbTab & "丑",
                                         "甲" & vbTab & "乙" & vbTab & "丙", "Life Conception" & vbCrLf & "丁    甲    " & vbCrLf & "丑    子",
                                         "Grave   Bath   Conception   Attire", "Total Element Count(Metal) : 3", "--= Missing Elements=--" & vbCrLf & "None",
-                                        "Wood: Green", "Kua Number: 9", "Hour: 辛 DO", "Nobleman Star", "Void branches: 戌 亥", "--== Information ==--"}
+                                        "Wood: Green", "Kua Number: 9", "Hour: 辛 DO", "Nobleman Star", "Void branches: 戌 亥", " Age: 2  to   11", "-= Meaning of Punishments =-", "--== Information ==--"}
                 Assert.Contains(Part, Summary)
             Next
             Assert.True(LorvoRia.My.MyProject.Forms.Form_GUI_FreeEdition.Visible)
@@ -75,7 +75,7 @@ Public Class MainFormTests
         Using Form As New Form_LPModule
             Form.Show()
             Form.List_NameList.SelectedIndex = 0
-            Assert.Equal(9, Form.List_LuckPeriod.Items.Count)
+            Assert.Equal(10, Form.List_LuckPeriod.Items.Count)
             Assert.Equal("Age 22 to 31   丙子", Form.List_LuckPeriod.Items(2))
             Form.List_LuckPeriod.SelectedIndex = 2
             Assert.Equal(Enumerable.Range(1971, 10).Select(Function(Y) Y.ToString()), Form.List_YearPeriod.Items.Cast(Of Object).Select(Function(Y) Y.ToString()))
