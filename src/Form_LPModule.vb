@@ -5,7 +5,7 @@ Public Class Form_LPModule
     Dim PersonEngine As New Engine
     Dim LPEngine As New Class_LP
 
-    Private Sub Form_LP_Module_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_LPModule_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Call NameList_Read(mNameList, Me.List_NameList)
 

@@ -41,7 +41,7 @@ Partial Class Form_Main
         Me.Button_LaunchModule_Marriage = New System.Windows.Forms.Button
         Me.Button_Launch_Module_2 = New System.Windows.Forms.Button
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.Button_LaunchModule_LP = New System.Windows.Forms.Button
         Me.Button_ComputeListofXDays = New System.Windows.Forms.Button
         Me.Button_PrepareLifeCalendar = New System.Windows.Forms.Button
         Me.NameStr.SuspendLayout()
@@ -252,14 +252,14 @@ Partial Class Form_Main
         '
         Me.OpenFileDialog1.FileName = "OpenFileDialog1"
         '
-        'Button1
+        'Button_LaunchModule_LP
         '
-        Me.Button1.Location = New System.Drawing.Point(12, 483)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(274, 29)
-        Me.Button1.TabIndex = 4
-        Me.Button1.Text = "LP Module"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.Button_LaunchModule_LP.Location = New System.Drawing.Point(12, 483)
+        Me.Button_LaunchModule_LP.Name = "Button_LaunchModule_LP"
+        Me.Button_LaunchModule_LP.Size = New System.Drawing.Size(274, 29)
+        Me.Button_LaunchModule_LP.TabIndex = 4
+        Me.Button_LaunchModule_LP.Text = "LP Module"
+        Me.Button_LaunchModule_LP.UseVisualStyleBackColor = True
         '
         'Button_ComputeListofXDays
         '
@@ -286,7 +286,7 @@ Partial Class Form_Main
         Me.ClientSize = New System.Drawing.Size(677, 674)
         Me.Controls.Add(Me.Button_PrepareLifeCalendar)
         Me.Controls.Add(Me.Button_ComputeListofXDays)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.Button_LaunchModule_LP)
         Me.Controls.Add(Me.Button_Launch_Module_2)
         Me.Controls.Add(Me.Button_LaunchModule_Marriage)
         Me.Controls.Add(Me.GroupBox2)
@@ -320,7 +320,7 @@ Partial Class Form_Main
     Friend WithEvents List_Year As System.Windows.Forms.ListBox
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents Button_Today As System.Windows.Forms.Button
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button_LaunchModule_LP As System.Windows.Forms.Button
     Friend WithEvents Button_SetasTodayPerson As System.Windows.Forms.Button
     Friend WithEvents Button_ComputeListofXDays As System.Windows.Forms.Button
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox

@@ -4,7 +4,7 @@ Public Class Form_Main
 
     Dim mNameList As New List_Class
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         NameList_Read(mNameList, List_NameList)
         DOB.Text = CStr(Today)
         TOB.Text = Format(Date.Now, "HHmm")
@@ -124,7 +124,7 @@ Public Class Form_Main
         Summary.Text = My_Today.GetAnalysisResult()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button_LaunchModule_LP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_LaunchModule_LP.Click
         Form_LPModule.Show()
     End Sub
 

@@ -25,7 +25,7 @@ Partial Class Form_ParentsHealthModule
         Me.TextBox_Summary = New System.Windows.Forms.TextBox()
         Me.Button_Compute = New System.Windows.Forms.Button()
         Me.List_NameList = New System.Windows.Forms.ListBox()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.Button_ClearAll = New System.Windows.Forms.Button()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -92,20 +92,20 @@ Partial Class Form_ParentsHealthModule
         Me.List_NameList.Size = New System.Drawing.Size(180, 121)
         Me.List_NameList.TabIndex = 14
         '
-        'Button1
+        'Button_ClearAll
         '
-        Me.Button1.Location = New System.Drawing.Point(31, 164)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(145, 21)
-        Me.Button1.TabIndex = 12
-        Me.Button1.Text = "Clear All"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.Button_ClearAll.Location = New System.Drawing.Point(31, 164)
+        Me.Button_ClearAll.Name = "Button_ClearAll"
+        Me.Button_ClearAll.Size = New System.Drawing.Size(145, 21)
+        Me.Button_ClearAll.TabIndex = 12
+        Me.Button_ClearAll.Text = "Clear All"
+        Me.Button_ClearAll.UseVisualStyleBackColor = True
         '
         'GroupBox1
         '
         Me.GroupBox1.Controls.Add(Me.Label1)
         Me.GroupBox1.Controls.Add(Me.List_NameList)
-        Me.GroupBox1.Controls.Add(Me.Button1)
+        Me.GroupBox1.Controls.Add(Me.Button_ClearAll)
         Me.GroupBox1.Location = New System.Drawing.Point(12, 9)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(201, 195)
@@ -218,7 +218,7 @@ Partial Class Form_ParentsHealthModule
     Friend WithEvents TextBox_Summary As System.Windows.Forms.TextBox
     Friend WithEvents Button_Compute As System.Windows.Forms.Button
     Friend WithEvents List_NameList As System.Windows.Forms.ListBox
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button_ClearAll As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents Label2 As System.Windows.Forms.Label

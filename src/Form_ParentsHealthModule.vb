@@ -80,7 +80,7 @@ Public Class Form_ParentsHealthModule
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button_ClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ClearAll.Click
         List_NameList.ClearSelected()
     End Sub
 End Class

@@ -8,7 +8,7 @@ Public Class Form_X_FrameFinder
     Private mResultsList As List_Class
     Dim D12Engine As New Class_Deities12
 
-    Private Sub Form_X_Class_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_X_FrameFinder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         NameList_Read(mNameList, Me.List_NameList)
         ' With no names the handler returns before the defaults below are set, so both year boxes
         ' stay empty and the meaning label keeps its placeholder dots.

@@ -30,7 +30,7 @@ Public Class ModuleTests
             Form.Button_Compute.PerformClick()
             Assert.Contains("Person DOB  : 10/1/1949", Form.TextBox_Summary.Text)
             Assert.Contains("--==== Destruction ===--" & vbCrLf & "5/5/2029", Form.TextBox_Summary.Text)
-            Form.Button1.PerformClick()
+            Form.Button_ClearAll.PerformClick()
             Assert.Equal(0, Form.List_NameList.SelectedItems.Count)
         End Using
     End Sub
