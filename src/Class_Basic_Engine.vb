@@ -108,7 +108,7 @@ Partial Public Class Class_Basic_Engine
     End Function
     ''' <summary>
     ''' Offsets 0, 3, 6 and 9 give the hour, day, month and year pillars three consecutive slots
-    ''' each, in the order Compute2 adds hidden stems. indexnumber runs 1 to 3.
+    ''' each, in the order ComputeChart adds hidden stems. indexnumber runs 1 to 3.
     ''' </summary>
     Public Function GetHidden_Element(indexnumber As Integer, pillartype As Class_Enum.ePillarLocation) As Integer
         If pillartype = Class_Enum.ePillarLocation.eHourPillar Then
@@ -126,37 +126,37 @@ Partial Public Class Class_Basic_Engine
         Return Get_E_ElementString(Element(index))
     End Function
 
-    Private Sub Compute2()
+    Private Sub ComputeChart()
         Dim i, j As Integer
-        Dim safe_cal As New Class_Binary10kCalendarModule
-        Dim safe_list As Class_Basic_List
-        Dim a_safe_record As Class_Binary10kCalendarModule.DataRecord
-        a_safe_record = New Class_Binary10kCalendarModule.DataRecord()
+        Dim CalendarFile As New Class_Binary10kCalendarModule
+        Dim HiddenStemList As Class_Basic_List
+        Dim Record As Class_Binary10kCalendarModule.DataRecord
+        Record = New Class_Binary10kCalendarModule.DataRecord()
         ' When the calendar has no record for the birth date, nothing is computed and all pillar,
         ' luck and stage arrays keep their defaults.
-        If safe_cal.ReadRecord(origbirthdate, a_safe_record) Then
+        If CalendarFile.ReadRecord(origbirthdate, Record) Then
             'pillar elements
-            Call AddElement(Get_Hour_Element(origbirthtime, a_safe_record.dayS, Class_Enum.ePillarBranchType.Heavenly))
-            Call AddElement(a_safe_record.dayS)
-            Call AddElement(a_safe_record.monthS)
-            Call AddElement(a_safe_record.yearS)
-            Call AddElement(Get_Hour_Element(origbirthtime, a_safe_record.dayS, Class_Enum.ePillarBranchType.Earthly))
-            Call AddElement(a_safe_record.dayB)
-            Call AddElement(a_safe_record.monthB)
-            Call AddElement(a_safe_record.yearB)
+            Call AddElement(Get_Hour_Element(origbirthtime, Record.dayS, Class_Enum.ePillarBranchType.Heavenly))
+            Call AddElement(Record.dayS)
+            Call AddElement(Record.monthS)
+            Call AddElement(Record.yearS)
+            Call AddElement(Get_Hour_Element(origbirthtime, Record.dayS, Class_Enum.ePillarBranchType.Earthly))
+            Call AddElement(Record.dayB)
+            Call AddElement(Record.monthB)
+            Call AddElement(Record.yearB)
 
             ' Each branch always adds exactly three hidden entries. Rows past the end of the
             ' returned list read as -1.
             For i = 5 To 8 'hidden elements
-                safe_list = Get_HiddenStem(Element(i))
+                HiddenStemList = Get_HiddenStem(Element(i))
                 For j = 1 To 3
-                    Call AddHiddenElement(safe_list(1.0, j))
+                    Call AddHiddenElement(HiddenStemList(1.0, j))
 
                 Next j
-                safe_list.Re_Initialize()
+                HiddenStemList.Re_Initialize()
             Next i
             'find the basic lifestyle
-            If isYang(a_safe_record.yearS, Class_Enum.ePillarBranchType.Heavenly) Then
+            If isYang(Record.yearS, Class_Enum.ePillarBranchType.Heavenly) Then
                 ' A yang year stem runs the luck pillars forward for gender 1 and backward for
                 ' gender -1, and a yin year stem reverses this. Any other gender leaves mFwdCycle
                 ' unchanged, 0 on a new engine, so every luck pillar repeats the month pillar.
@@ -173,10 +173,10 @@ Partial Public Class Class_Basic_Engine
                 ' branches in 1 to 12. For example, month stem 9 running forward gives 9 + 3 = 12
                 ' for the third pillar, stored as 2. Month branch 1 running backward gives 1 - 10
                 ' = -9 for the tenth pillar, stored as 3.
-                lps(i) = a_safe_record.monthS + mFwdCycle * (i + 1)
+                lps(i) = Record.monthS + mFwdCycle * (i + 1)
                 If lps(i) > 10 Then lps(i) -= 10
                 If lps(i) <= 0 Then lps(i) += 10
-                lpb(i) = a_safe_record.monthB + mFwdCycle * (i + 1)
+                lpb(i) = Record.monthB + mFwdCycle * (i + 1)
                 If lpb(i) > 12 Then lpb(i) -= 12
                 If lpb(i) <= 0 Then lpb(i) += 12
             Next i
@@ -215,7 +215,7 @@ Partial Public Class Class_Basic_Engine
         HouseArray(2.0, 2.0) = (Element(7) + 2) Mod 12 + 1
     End Sub
     Public Sub compute()
-        Compute2()
+        ComputeChart()
 
     End Sub
     ''' <summary>
@@ -243,26 +243,26 @@ Partial Public Class Class_Basic_Engine
     ''' 00:59. Minutes 60 to 99 and values from 2400 up fall in no range and return -1.
     ''' </summary>
     Private Function GetHourAnimalType(Hour As String) As Integer
-        Dim safe_number As Double = Val(Hour)
-        If safe_number >= 0 And safe_number <= 59 Then Return 1
-        If safe_number >= 100 And safe_number <= 259 Then Return 2
-        If safe_number >= 300 And safe_number <= 459 Then Return 3
-        If safe_number >= 500 And safe_number <= 659 Then Return 4
-        If safe_number >= 700 And safe_number <= 859 Then Return 5
-        If safe_number >= 900 And safe_number <= 1059 Then Return 6
-        If safe_number >= 1100 And safe_number <= 1259 Then Return 7
-        If safe_number >= 1300 And safe_number <= 1459 Then Return 8
-        If safe_number >= 1500 And safe_number <= 1659 Then Return 9
-        If safe_number >= 1700 And safe_number <= 1859 Then Return 10
-        If safe_number >= 1900 And safe_number <= 2059 Then Return 11
-        If safe_number >= 2100 And safe_number <= 2259 Then Return 12
-        If safe_number >= 2300 And safe_number <= 2359 Then Return 1
+        Dim HourValue As Double = Val(Hour)
+        If HourValue >= 0 And HourValue <= 59 Then Return 1
+        If HourValue >= 100 And HourValue <= 259 Then Return 2
+        If HourValue >= 300 And HourValue <= 459 Then Return 3
+        If HourValue >= 500 And HourValue <= 659 Then Return 4
+        If HourValue >= 700 And HourValue <= 859 Then Return 5
+        If HourValue >= 900 And HourValue <= 1059 Then Return 6
+        If HourValue >= 1100 And HourValue <= 1259 Then Return 7
+        If HourValue >= 1300 And HourValue <= 1459 Then Return 8
+        If HourValue >= 1500 And HourValue <= 1659 Then Return 9
+        If HourValue >= 1700 And HourValue <= 1859 Then Return 10
+        If HourValue >= 1900 And HourValue <= 2059 Then Return 11
+        If HourValue >= 2100 And HourValue <= 2259 Then Return 12
+        If HourValue >= 2300 And HourValue <= 2359 Then Return 1
         Return -1
     End Function
     Private Function isLateRate(Hour As String) As Boolean
-        Dim safe_number As Double = Val(Hour)
+        Dim HourValue As Double = Val(Hour)
         isLateRate = False
-        If safe_number >= 2300 And safe_number <= 2359 Then Return True
+        If HourValue >= 2300 And HourValue <= 2359 Then Return True
     End Function
     ''' <summary>
     ''' Yang (odd) stems walk the twelve stages forward through the branches and yin (even) stems
@@ -271,34 +271,34 @@ Partial Public Class Class_Basic_Engine
     ''' gives 11, Bath. Stems 3 and 5 share an offset, as do 4 and 6, so each pair shares one cycle.
     ''' </summary>
     Private Function TenHeavelyStemLifeCycleStage(H_Element As Integer, E_Element As Integer) As Class_Enum.eLifeCycleofTenHeavenlyStem
-        Dim safe_startvalue As Integer
+        Dim StartOffset As Integer
         ' NA is returned only when the sum is negative, since Mod keeps the sign of the dividend.
         ' A stem outside 1 to 10 gets offset 0 and follows the yin order.
         TenHeavelyStemLifeCycleStage = Class_Enum.eLifeCycleofTenHeavenlyStem.NA
         Select Case H_Element
             Case 1
-                safe_startvalue = 0
+                StartOffset = 0
             Case 3
-                safe_startvalue = 9
+                StartOffset = 9
             Case 5
-                safe_startvalue = 9
+                StartOffset = 9
             Case 7
-                safe_startvalue = 6
+                StartOffset = 6
             Case 9
-                safe_startvalue = 3
+                StartOffset = 3
             Case 2
-                safe_startvalue = 5
+                StartOffset = 5
             Case 4
-                safe_startvalue = 2
+                StartOffset = 2
             Case 6
-                safe_startvalue = 2
+                StartOffset = 2
             Case 8
-                safe_startvalue = 11
+                StartOffset = 11
             Case 10
-                safe_startvalue = 8
+                StartOffset = 8
         End Select
         If H_Element = 1 Or H_Element = 3 Or H_Element = 5 Or H_Element = 7 Or H_Element = 9 Then
-            Select Case (E_Element + safe_startvalue) Mod 12
+            Select Case (E_Element + StartOffset) Mod 12
                 Case 0
                     Return Class_Enum.eLifeCycleofTenHeavenlyStem.Birth
                 Case 1
@@ -325,7 +325,7 @@ Partial Public Class Class_Basic_Engine
                     Return Class_Enum.eLifeCycleofTenHeavenlyStem.Nurture
             End Select
         Else
-            Select Case (E_Element + safe_startvalue) Mod 12
+            Select Case (E_Element + StartOffset) Mod 12
                 Case 0
                     Return Class_Enum.eLifeCycleofTenHeavenlyStem.Birth
                 Case 11

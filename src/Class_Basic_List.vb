@@ -105,23 +105,23 @@ Public Class Class_Basic_List
     ''' The copy uses the old column count, and the caller updates mCurColumn afterwards.
     ''' </summary>
     Private Sub ResizeArrayColumn(ByVal newColumnSize As Double)
-        Dim safearray(,) As Object
-        ReDim safearray(newColumnSize, mCurRow)
-        Dim safeindexarray() As Double
+        Dim NewArray(,) As Object
+        ReDim NewArray(newColumnSize, mCurRow)
+        Dim NewCount() As Double
         Dim c, r As Double
-        ReDim safeindexarray(newColumnSize)
+        ReDim NewCount(newColumnSize)
         For c = 1.0 To mCurColumn
             For r = 1.0 To mCurRow
-                safearray(c, r) = mListArray(c, r)
+                NewArray(c, r) = mListArray(c, r)
             Next r
         Next c
         For c = 1.0 To mCurColumn
-            safeindexarray(c) = mListCount(c)
+            NewCount(c) = mListCount(c)
         Next c
         Erase mListArray
         Erase mListCount
-        mListArray = safearray
-        mListCount = safeindexarray
+        mListArray = NewArray
+        mListCount = NewCount
     End Sub
     Public Function GetArrayCount(ByVal ListColumn As Double) As Double
         If ListColumn <= mCurColumn Then
@@ -131,7 +131,7 @@ Public Class Class_Basic_List
         End If
     End Function
     Public Sub DeleteArrayItem(ByVal ListColumn As Double, ByVal ListRow As Double)
-        Dim safeRow As Double
+        Dim Row As Double
         If ListColumn = 0 Or ListRow = 0 Then Exit Sub
         If ListColumn > mCurColumn Or ListRow > mCurRow Then Exit Sub
         ' Removing the only item of the only column resets the whole list.
@@ -150,9 +150,9 @@ Public Class Class_Basic_List
             If ListRow > GetArrayCount(ListColumn) Then
                 Exit Sub
             Else
-                For safeRow = ListRow + 1.0 To Me.GetArrayCount(ListColumn)
-                    mListArray(ListColumn, safeRow - 1.0) = mListArray(ListColumn, safeRow)
-                Next safeRow
+                For Row = ListRow + 1.0 To Me.GetArrayCount(ListColumn)
+                    mListArray(ListColumn, Row - 1.0) = mListArray(ListColumn, Row)
+                Next Row
                 mListArray(ListColumn, GetArrayCount(ListColumn)) = mClearStr
                 mListCount(ListColumn) -= 1
             End If
@@ -160,18 +160,18 @@ Public Class Class_Basic_List
     End Sub
     Public Sub RemoveDuplicateItems()
         Dim col, i, j As Double
-        Dim savevariant As Object
+        Dim CurrentItem As Object
         For col = 1.0 To mCurColumn
             For i = 1.0 To GetArrayCount(col)
                 ' The loop ends are read once, so rows that deletions blanked are left out here.
                 If i > GetArrayCount(col) Then Exit For
                 If Me.GetArrayCount(col) > 0 Then
-                    savevariant = Me(col, i)
+                    CurrentItem = Me(col, i)
                 End If
                 For j = i + 1.0 To GetArrayCount(col)
                     If j > GetArrayCount(col) Then Exit For
                     ' Items are compared by their text form, so 1 and "1" count as duplicates.
-                    If (StrComp(Convert.ToString(savevariant), Me(col, j).ToString) = 0) Then
+                    If (StrComp(Convert.ToString(CurrentItem), Me(col, j).ToString) = 0) Then
                         Me.DeleteArrayItem(col, j)
                         ' Restarting the inner scan rechecks the items that have just moved up one
                         ' row.

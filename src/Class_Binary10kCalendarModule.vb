@@ -77,7 +77,7 @@ Public Class Class_Binary10kCalendarModule
             Return False
         End If
         ' Dates before the first record fall in the header, which holds no records.
-        If OffSet2(Ref_Date) < Fileheader_size Then Return False
+        If RecordSlot(Ref_Date) < Fileheader_size Then Return False
 
 
         Dim mFileStream1 As System.IO.FileStream = New System.IO.FileStream(datafilenamepath, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
@@ -88,7 +88,7 @@ Public Class Class_Binary10kCalendarModule
         If (CheckVersion(databuffer(0))) Then
             ' The result counts records, not bytes. For example, 1912-02-20 at any time is 1 day
             ' past the first record's date, so the record starts at byte (1 + 200) * 10 = 2010.
-            mFileStream1.Seek(OffSet2(Ref_Date) * databuffersize, IO.SeekOrigin.Begin)
+            mFileStream1.Seek(RecordSlot(Ref_Date) * databuffersize, IO.SeekOrigin.Begin)
             Dim BytesRead As Integer = mFileStream1.Read(databuffer, 0, databuffersize)
             mFileStream1.Close()
             System.Windows.Forms.Application.DoEvents()
@@ -125,7 +125,7 @@ Public Class Class_Binary10kCalendarModule
         Dim mFileStream As System.IO.FileStream = New System.IO.FileStream(Binaryoutputfile_FullPath, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.Read)
 
         ' Seeking past the end and writing extends the file.
-        mFileStream.Seek(OffSet2(Ref_Date) * databuffersize, IO.SeekOrigin.Begin)
+        mFileStream.Seek(RecordSlot(Ref_Date) * databuffersize, IO.SeekOrigin.Begin)
         mFileStream.Write(databuffer, 0, databuffersize)
         mFileStream.Close()
 
@@ -302,14 +302,14 @@ Public Class Class_Binary10kCalendarModule
 
     End Sub
 
-    Private Function OffSet2(ByVal Date1 As DateTime) As Double
+    Private Function RecordSlot(ByVal Date1 As DateTime) As Double
         Dim Date2 As New DateTime(1912, 2, 19)
         Dim span As TimeSpan = Date1.Date.Subtract(Date2)
 
         ' Whole days from the first record's date, so the time of day does not shift the slot.
         ' Dates before it give slots below the header size, one slot each.
-        OffSet2 = span.Days
-        OffSet2 += Fileheader_size
+        RecordSlot = span.Days
+        RecordSlot += Fileheader_size
     End Function
 
     Public Function isExists(ByVal Binaryoutputfile_FullPath As String) As Boolean

@@ -18,7 +18,7 @@ Public Class Form_CreateLifeExcelSheet
     End Sub
 
     Private Sub List_NameList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List_NameList.SelectedIndexChanged
-        Dim Yang As Integer
+        Dim Gender As Integer
         Dim index As Integer
         Dim name As String            ' to store full name of the person
 
@@ -27,14 +27,14 @@ Public Class Form_CreateLifeExcelSheet
 
         name = List_NameList.Items.Item(List_NameList.SelectedIndex)
         index = Namelist_GetCorrespondingIndex_from_mList(mNameList, List_NameList.Items(List_NameList.SelectedIndex))
-        ' Any value other than 0 or 1 leaves Yang at 0 when it is passed to Init.
+        ' Any value other than 0 or 1 leaves Gender at 0 when it is passed to Init.
         If mNameList(5, index) = 0 Then
-            Yang = 1
+            Gender = 1
         ElseIf mNameList(5, index) = 1 Then
-            Yang = -1
+            Gender = -1
         End If
         'Initialize the PersonEngine with the mNameList values
-        PersonEngine.Init(mNameList(3, index), mNameList(4, index), Yang)
+        PersonEngine.Init(mNameList(3, index), mNameList(4, index), Gender)
         PersonEngine.compute()
 
     End Sub

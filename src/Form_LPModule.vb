@@ -57,7 +57,7 @@ Public Class Form_LPModule
 
     Private Sub List_YearPeriod_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List_YearPeriod.SelectedIndexChanged
 
-        Dim BazuGan As Integer
+        Dim Period As Integer
 
         ' Clearing the year list when the period changes can raise this event with nothing
         ' selected.
@@ -67,11 +67,11 @@ Public Class Form_LPModule
 
         ' List indexes start at 0 but luck periods are numbered from 1, so the first period in the
         ' list is period 1.
-        BazuGan = Me.List_LuckPeriod.SelectedIndex + 1
+        Period = Me.List_LuckPeriod.SelectedIndex + 1
 
         ' Each year item must convert to Double, or CDbl throws.
-        Call LPEngine.Compute_Luck_YearlyLuck(PersonEngine, PersonEngine.Get_LuckPillar_Parameter(BazuGan, Class_Enum.eLuckPillarParameterType.Heavenly), _
-                        PersonEngine.Get_LuckPillar_Parameter(BazuGan, Class_Enum.eLuckPillarParameterType.Earthly), _
+        Call LPEngine.Compute_Luck_YearlyLuck(PersonEngine, PersonEngine.Get_LuckPillar_Parameter(Period, Class_Enum.eLuckPillarParameterType.Heavenly), _
+                        PersonEngine.Get_LuckPillar_Parameter(Period, Class_Enum.eLuckPillarParameterType.Earthly), _
                         CDbl(List_YearPeriod.Items(List_YearPeriod.SelectedIndex)))
 
         Me.TextBox_Summary.Text = LPEngine.GetResult_LuckPillarAnalysis
