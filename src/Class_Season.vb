@@ -7,7 +7,7 @@ Public Class Class_Season
     Private SeasonAnalysisStr As String = ""
     Private HouseArray As New List_Class
     Private DaysFromSeasonMarker As Integer
-    Private DaysFromSeasonMarkerHiddenStem As Integer
+    Private RealSeasonElement As Integer
 
     ' Retrieve the real Season Element
     Private Function RetreiveRealSeasonElement(ByVal EngineUsed As Engine) As Integer
@@ -134,12 +134,12 @@ Public Class Class_Season
         ' This must come before RetreiveRealSeasonElement, which reads DaysFromSeasonMarker rather
         ' than taking it as an argument.
         DaysFromSeasonMarker = Module_Shared.FindDaysFromStartSeasonMarker(EngineUsed.mDOB)
-        ' Despite the field name, this holds a stem index from the table above, not a day count.
-        ' It is read as a heavenly stem on the next lines and in the report text.
-        DaysFromSeasonMarkerHiddenStem = RetreiveRealSeasonElement(EngineUsed) 'Retrieve the Real Season Element
+        ' A stem index from the table above, read as a heavenly stem on the next lines and in the
+        ' report text.
+        RealSeasonElement = RetreiveRealSeasonElement(EngineUsed) 'Retrieve the Real Season Element
 
         DMe = Module_Shared.Get_ElementNature(DMelem, Class_Enum.ePillarBranchType.Heavenly)
-        DayBirthDestroy = Module_Shared.Get_ElementNature(DaysFromSeasonMarkerHiddenStem, Class_Enum.ePillarBranchType.Heavenly)
+        DayBirthDestroy = Module_Shared.Get_ElementNature(RealSeasonElement, Class_Enum.ePillarBranchType.Heavenly)
         ' Day Master is compared with the dominant stem, not the month branch. The birth or
         ' destroy relation picks one of four rows, and being in a favourable season raises the
         ' result by one step. For example, BirthElement with a favourable season gives VeryStrong,
@@ -182,7 +182,7 @@ Public Class Class_Season
         & " (" & EngineUsed.Element_Chinese(2) _
         & ")" & vbCrLf
         ' Prints the raw day count followed by "th", whatever the number is.
-        SeasonAnalysisStr = SeasonAnalysisStr & "Born in the " & DaysFromSeasonMarker & "th Day where " & Module_Shared.Get_H_ElementString(DaysFromSeasonMarkerHiddenStem) & " is in abundance" & vbCrLf
+        SeasonAnalysisStr = SeasonAnalysisStr & "Born in the " & DaysFromSeasonMarker & "th Day where " & Module_Shared.Get_H_ElementString(RealSeasonElement) & " is in abundance" & vbCrLf
         Select Case CalculateSeasonStrength
             Case Class_Enum.eStrength.VeryStrong
                 SeasonAnalysisStr = SeasonAnalysisStr & "DM born in Season, very strong"
@@ -264,13 +264,13 @@ Public Class Class_Season
     ''' </summary>
     Private Sub ComputeHouseofLifeMeaning(ByVal EngineUsed As Engine)
         Dim ClashCombination As New Class_Combination
-        Dim Cn As Integer
-        Dim Ccs As New Class_God
-        Dim TempArray_List_Class As List_Class
-        ' Assigning Nothing to a Boolean gives False. Both flags are reused as scratch results by
-        ' every check below, so their names describe only the first use.
-        Dim Cn_MonthAnd10g As Boolean = Nothing
-        Dim HOL_GodClash As Boolean = Nothing
+        Dim Index As Integer
+        Dim God As New Class_God
+        Dim HouseHiddenStems As List_Class
+        ' Assigning Nothing to a Boolean gives False. Both flags hold the results of each pair of
+        ' checks below in turn.
+        Dim FirstFound As Boolean = Nothing
+        Dim SecondFound As Boolean = Nothing
 
         ' With Hour equal to 0, the whole section is skipped, including both banners.
         If EngineUsed(Class_Enum.eProperty.Hour) = 0 Then
@@ -282,30 +282,30 @@ Public Class Class_Season
         SeasonAnalysisStr = SeasonAnalysisStr & "--====================--" & vbCrLf
         ' The house-of-life branch is tested for a clash with Element(6) and with Element(8), the
         ' branch used for the celestial animal. Either clash alone adds the line.
-        Cn_MonthAnd10g = ClashCombination.Heavenly_Earthly_Clash_2Combo( _
+        FirstFound = ClashCombination.Heavenly_Earthly_Clash_2Combo( _
             EngineUsed.getHouseofLifeConception(1, 2), _
             EngineUsed.Element(6), _
             Class_Enum.ePillarBranchType.Earthly _
         )
-        HOL_GodClash = ClashCombination.Heavenly_Earthly_Clash_2Combo( _
+        SecondFound = ClashCombination.Heavenly_Earthly_Clash_2Combo( _
             EngineUsed.getHouseofLifeConception(1, 2), _
             EngineUsed.Element(8), _
             Class_Enum.ePillarBranchType.Earthly _
         )
-        If Cn_MonthAnd10g Or HOL_GodClash Then
+        If FirstFound Or SecondFound Then
             SeasonAnalysisStr = SeasonAnalysisStr & "(Clashed) Possible short lived, weak, poverty" & vbCrLf
         End If
-        Cn_MonthAnd10g = Ccs.isRobbingStar( _
+        FirstFound = God.isRobbingStar( _
             EngineUsed.Element(6), _
             EngineUsed.Element(8), _
             EngineUsed.getHouseofLifeConception(1, 2) _
         )
-        HOL_GodClash = Ccs.isDeathStar( _
+        SecondFound = God.isDeathStar( _
             EngineUsed.Element(6), _
             EngineUsed.Element(8), _
             EngineUsed.getHouseofLifeConception(1, 2) _
         )
-        If Cn_MonthAnd10g Or HOL_GodClash Then
+        If FirstFound Or SecondFound Then
             SeasonAnalysisStr = SeasonAnalysisStr & "(Rob/Death Star) Sickly" & vbCrLf
             ' The child-birth line is added only when GenderType is -1.
             If EngineUsed(Class_Enum.eProperty.GenderType) = -1 Then
@@ -315,26 +315,26 @@ Public Class Class_Season
         End If
 
 
-        Cn_MonthAnd10g = Ccs.isLonelyStar( _
+        FirstFound = God.isLonelyStar( _
             EngineUsed.Element(6), _
             EngineUsed.Element(8), _
             EngineUsed.getHouseofLifeConception(1, 2) _
         )
-        HOL_GodClash = Ccs.isSolitaryStar( _
+        SecondFound = God.isSolitaryStar( _
             EngineUsed.Element(6), _
             EngineUsed.Element(8), _
             EngineUsed.getHouseofLifeConception(1, 2) _
         )
-        If Cn_MonthAnd10g Or HOL_GodClash Then
+        If FirstFound Or SecondFound Then
             SeasonAnalysisStr = SeasonAnalysisStr & "(Lonely/Solitary) Loneliness" & vbCrLf
             SeasonAnalysisStr = SeasonAnalysisStr & "(Lonely/Solitary) Difficulty in marriage" & vbCrLf
             SeasonAnalysisStr = SeasonAnalysisStr & "(Lonely/Solitary) Woman may become nun" & vbCrLf
         End If
 
-        ' Cn_MonthAnd10g must keep this travelling-horse result until the combined check further
+        ' FirstFound must keep this travelling-horse result until the combined check further
         ' down. Assigning it again before that point changes the combined reading.
-        Cn_MonthAnd10g = Ccs.isTravellingHorseStar(EngineUsed.Element(6), EngineUsed.Element(8), EngineUsed.getHouseofLifeConception(1, 2))
-        If Cn_MonthAnd10g Then
+        FirstFound = God.isTravellingHorseStar(EngineUsed.Element(6), EngineUsed.Element(8), EngineUsed.getHouseofLifeConception(1, 2))
+        If FirstFound Then
             ' The wife and flirt lines need the house of life to be at Coming_of_Age as well. The
             ' migration line needs only the star.
             If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHouseofLife) = Class_Enum.eLifeCycleofTenHeavenlyStem.Coming_of_Age Then
@@ -344,19 +344,19 @@ Public Class Class_Season
             SeasonAnalysisStr = SeasonAnalysisStr & "(Tra. Horse) Migration" & vbCrLf
         End If
 
-        HOL_GodClash = Ccs.isFlowerofRomanceStar( _
+        SecondFound = God.isFlowerofRomanceStar( _
             EngineUsed.Element(6), _
             EngineUsed.Element(8), _
             EngineUsed.getHouseofLifeConception(1, 2) _
         )
-        If HOL_GodClash Then
+        If SecondFound Then
             SeasonAnalysisStr = SeasonAnalysisStr & "(Flower Rom.) Romantic and Flirtatious" & vbCrLf
             SeasonAnalysisStr = SeasonAnalysisStr & "(Flower Rom.) Heaven void can mellow the effect" & vbCrLf
         End If
 
         ' Both stars must be present here. This reuses the travelling-horse and flower-of-romance
         ' results from just above, so those two checks must stay directly before this one.
-        If Cn_MonthAnd10g And HOL_GodClash Then
+        If FirstFound And SecondFound Then
             SeasonAnalysisStr = SeasonAnalysisStr & "(Flower R + Tra Hrs) Problem in love affair" & vbCrLf
             SeasonAnalysisStr = SeasonAnalysisStr & "(Flower R + Tra Hrs) Migration" & vbCrLf
             SeasonAnalysisStr = SeasonAnalysisStr & "(Flower R + Tra Hrs) Woman may have miscarriage" & vbCrLf
@@ -364,19 +364,19 @@ Public Class Class_Season
 
         ' The hidden stems of the house-of-life branch are each classed against the Day Master.
         ' Either wealth god makes the loop write the wealth line, so both flags start cleared.
-        Cn_MonthAnd10g = False
-        HOL_GodClash = False
-        TempArray_List_Class = Module_Shared.Get_HiddenStem(EngineUsed.getHouseofLifeConception(1, 2))
-        For Cn = 1 To TempArray_List_Class.GetArrayCount(1)
-            If Ccs.Identify10G(EngineUsed.Element(2), _
-                               TempArray_List_Class(1, Cn)) = Class_Enum.e10Gods.DirectWealth Then
-                Cn_MonthAnd10g = True
+        FirstFound = False
+        SecondFound = False
+        HouseHiddenStems = Module_Shared.Get_HiddenStem(EngineUsed.getHouseofLifeConception(1, 2))
+        For Index = 1 To HouseHiddenStems.GetArrayCount(1)
+            If God.Identify10G(EngineUsed.Element(2), _
+                               HouseHiddenStems(1, Index)) = Class_Enum.e10Gods.DirectWealth Then
+                FirstFound = True
             End If
-            If Ccs.Identify10G(EngineUsed.Element(2), _
-                               TempArray_List_Class(1, Cn)) = Class_Enum.e10Gods.IndirectWealth Then
-                HOL_GodClash = True
+            If God.Identify10G(EngineUsed.Element(2), _
+                               HouseHiddenStems(1, Index)) = Class_Enum.e10Gods.IndirectWealth Then
+                SecondFound = True
             End If
-            If Cn_MonthAnd10g Or HOL_GodClash Then
+            If FirstFound Or SecondFound Then
                 SeasonAnalysisStr = SeasonAnalysisStr & "(Wealth Star) Wealthy" & vbCrLf
             End If
         Next
@@ -387,21 +387,21 @@ Public Class Class_Season
             SeasonAnalysisStr = SeasonAnalysisStr & "(Duplicating) Knowledgeable and Decision Maker" & vbCrLf
         End If
 
-        Cn_MonthAnd10g = Ccs.isNobleMan( _
+        FirstFound = God.isNobleMan( _
             EngineUsed.Element(2), _
             EngineUsed.getHouseofLifeConception(1, 2) _
         )
         ' A noble-man match is reported only when the house of life is at Birth or Coming_of_Age.
-        ' HOL_GodClash is cleared first so that an earlier result cannot carry into this check.
-        If Cn_MonthAnd10g = True Then
-            HOL_GodClash = False
+        ' SecondFound is cleared first so that an earlier result cannot carry into this check.
+        If FirstFound = True Then
+            SecondFound = False
             If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHouseofLife) = Class_Enum.eLifeCycleofTenHeavenlyStem.Birth Then
-                HOL_GodClash = True
+                SecondFound = True
             End If
             If EngineUsed.getLIfeCycleStage(Class_Enum.ePillarLocation.eHouseofLife) = Class_Enum.eLifeCycleofTenHeavenlyStem.Coming_of_Age Then
-                HOL_GodClash = True
+                SecondFound = True
             End If
-            If HOL_GodClash = True Then
+            If SecondFound = True Then
                 SeasonAnalysisStr = SeasonAnalysisStr & "(Nobleman) Learned and Intelligent Person" & vbCrLf
             End If
         End If
@@ -409,17 +409,17 @@ Public Class Class_Season
 
         ' This check needs two clashes together: the Element(3) stem against the conception stem,
         ' and the season branch against the conception branch.
-        Cn_MonthAnd10g = ClashCombination.Heavenly_Earthly_Clash_2Combo( _
+        FirstFound = ClashCombination.Heavenly_Earthly_Clash_2Combo( _
             EngineUsed.Element(3), _
             EngineUsed.getHouseofLifeConception(2, 1), _
             Class_Enum.ePillarBranchType.Heavenly _
         )
-        HOL_GodClash = ClashCombination.Heavenly_Earthly_Clash_2Combo( _
+        SecondFound = ClashCombination.Heavenly_Earthly_Clash_2Combo( _
             EngineUsed.Element(7), _
             EngineUsed.getHouseofLifeConception(2, 2), _
             Class_Enum.ePillarBranchType.Earthly _
         )
-        If Cn_MonthAnd10g And HOL_GodClash Then
+        If FirstFound And SecondFound Then
             SeasonAnalysisStr = SeasonAnalysisStr & "(Conception Clash) Ophan at young age" & vbCrLf
         End If
 
@@ -427,17 +427,17 @@ Public Class Class_Season
         ' This check needs just one clash: the season branch or the animal branch against the
         ' conception branch. It writes the same orphan line as the check above, so the line can
         ' appear twice.
-        Cn_MonthAnd10g = ClashCombination.Heavenly_Earthly_Clash_2Combo( _
+        FirstFound = ClashCombination.Heavenly_Earthly_Clash_2Combo( _
             EngineUsed.Element(7), _
             EngineUsed.getHouseofLifeConception(2, 2), _
             Class_Enum.ePillarBranchType.Earthly _
         )
-        HOL_GodClash = ClashCombination.Heavenly_Earthly_Clash_2Combo( _
+        SecondFound = ClashCombination.Heavenly_Earthly_Clash_2Combo( _
             EngineUsed.Element(8), _
             EngineUsed.getHouseofLifeConception(2, 2), _
             Class_Enum.ePillarBranchType.Earthly _
         )
-        If Cn_MonthAnd10g Or HOL_GodClash Then
+        If FirstFound Or SecondFound Then
             SeasonAnalysisStr = SeasonAnalysisStr & "(Conception Clash) Ophan at young age" & vbCrLf
         End If
 
