@@ -67,7 +67,7 @@ Partial Public Class Basic_DateCheckClash_Class
                 Next
             Next
             If mPersonIndexCount > 0 AndAlso isAllClashFlagTrue() Then
-                ListofClashDays(CheckPunishmentType)(CDbl(YearColumn)) = DateText
+                ListofClashDays(CheckPunishmentType)(YearColumn) = DateText
             End If
             If mIncrementaldayrate = eIncrementalRate.eRate_Daily Then
                 TestDate = TestDate.AddDays(1)

@@ -97,9 +97,7 @@ Public Class Class_Excel_v01
 
 
         ' create workbook
-        Dim cc As Object
-        cc = Reflection.Missing.Value
-        workbook = excelapp.Workbooks.Add(cc)
+        workbook = excelapp.Workbooks.Add(Reflection.Missing.Value)
         ' Get the workbook.
         workbook = excelapp.Workbooks.Item(1)
         ' Get the worksheet.

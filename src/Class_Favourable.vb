@@ -34,17 +34,15 @@ Public Class Class_Favourable
     ''' Stored Double counts are converted to Integer.
     ''' </summary>
     Public Function GetElementCount(ByVal vData As Class_Enum.eElementNatureType, ByVal PillarType As Integer) As Integer
-        Dim functionReturnValue As Integer = 0
-
-        If PillarType = 1 Then ' Main
-            functionReturnValue = MainElementCount(vData)
-        ElseIf PillarType = 0 Then ' Hidden
-            functionReturnValue = HiddenElementCount(vData)
-        ElseIf PillarType = 2 Then ' Total
-            functionReturnValue = TotalElementCount(vData)
+        If PillarType = Class_Enum.ePillarType.Main Then
+            Return MainElementCount(vData)
+        ElseIf PillarType = Class_Enum.ePillarType.Hidden Then
+            Return HiddenElementCount(vData)
+        ElseIf PillarType = Class_Enum.ePillarType.Total Then
+            Return TotalElementCount(vData)
         End If
 
-        Return functionReturnValue
+        Return 0
     End Function
 
     ''' <summary>
@@ -166,7 +164,6 @@ Public Class Class_Favourable
 
             End Select
             AnalyzeResult = AnalyzeResult & vbCrLf & Unfavourable & vbCrLf
-            AnalyzeResult = AnalyzeResult
         End If
 
         ' Weak day master: two favourable elements including its own, three unfavourable. The
@@ -211,7 +208,6 @@ Public Class Class_Favourable
 
             End Select
             AnalyzeResult = AnalyzeResult & vbCrLf & Unfavourable & vbCrLf
-            AnalyzeResult = AnalyzeResult
 
         End If
 

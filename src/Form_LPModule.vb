@@ -36,7 +36,7 @@ Public Class Form_LPModule
                 ConvertHEtoChinese(PersonEngine.Get_LuckPillar_Parameter(Period, Class_Enum.eLuckPillarParameterType.Heavenly), Class_Enum.ePillarBranchType.Heavenly) & _
                 ConvertHEtoChinese(PersonEngine.Get_LuckPillar_Parameter(Period, Class_Enum.eLuckPillarParameterType.Earthly), Class_Enum.ePillarBranchType.Earthly))
             For Year As Integer = 0 To 9
-                mYearList(CDbl(Period)) = CDate(PersonEngine.mDOB).Year + Age + Year
+                mYearList(Period) = CDate(PersonEngine.mDOB).Year + Age + Year
             Next
         Next
     End Sub
