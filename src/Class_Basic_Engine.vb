@@ -160,11 +160,11 @@ Partial Public Class Class_Basic_Engine
                 ' A yang year stem runs the luck pillars forward for gender 1 and backward for
                 ' gender -1, and a yin year stem reverses this. Any other gender leaves mFwdCycle
                 ' unchanged, 0 on a new engine, so every luck pillar repeats the month pillar.
-                If origgen = -1 Then mFwdCycle = -1
-                If origgen = 1 Then mFwdCycle = 1
+                If origgen = eGender.Female Then mFwdCycle = -1
+                If origgen = eGender.Male Then mFwdCycle = 1
             Else
-                If origgen = -1 Then mFwdCycle = 1
-                If origgen = 1 Then mFwdCycle = -1
+                If origgen = eGender.Female Then mFwdCycle = 1
+                If origgen = eGender.Male Then mFwdCycle = -1
             End If
             mDaysFromSeasonMarker = FindDaysFromSeasonMarker(origbirthdate, mFwdCycle)
             'calculate the luck pillar

@@ -148,7 +148,7 @@ Public Class Class_Deities12
         Dim result As Integer
 
         ' Uses a fixed noon time for every date.
-        DateEngine.Init(InputDate, "12:00:00", 1)
+        DateEngine.Init(InputDate, "12:00:00", eGender.Male)
         DateEngine.compute()
 
         result = GetDeityNumber(DateEngine.Element(6), DateEngine.Element(7))

@@ -22,7 +22,7 @@ Partial Public Class Class_FrameFinder
         Do While TestDate < Date.Today.AddYears(mMaxYeartoProcess)
             Dim DateText As String = DateToText(TestDate)
             Dim Clash As Boolean = False
-            DateEngine.Init(DateText, "1200", 1)
+            DateEngine.Init(DateText, "1200", eGender.Male)
             DateEngine.compute()
             For i As Integer = 1 To 4
                 If CombClass.Heavenly_Earthly_Clash_2Combo(UsablePersonElement(1, i), DateEngine.Element(2), Class_Enum.ePillarBranchType.Heavenly) Then Clash = True

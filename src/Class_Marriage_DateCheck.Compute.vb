@@ -54,7 +54,7 @@ Partial Public Class Class_Marriage_DateCheck
 
         Do While TestDate < Date.Today.AddYears(mMaxYearToProcess)
             Dim DateText As String = DateToText(TestDate)
-            DateEngine.Init(DateText, "1200", 1)
+            DateEngine.Init(DateText, "1200", eGender.Male)
             DateEngine.compute()
             Calendar.ReadRecord(TestDate, Record)
             Dim Good As Boolean = DeitiesOption(Record.Diety12)

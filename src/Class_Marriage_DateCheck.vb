@@ -109,7 +109,7 @@ Partial Public Class Class_Marriage_DateCheck
         For ChartHour As Integer = 4 To 20 Step 2
             ' Gender 1 is used for the date chart, and each slot re-initializes the shared
             ' DateEngine.
-            DateEngine.Init(DateString, ChartHour.ToString & ":00:00", 1)
+            DateEngine.Init(DateString, ChartHour.ToString & ":00:00", eGender.Male)
             DateEngine.compute()
             Dim ClashFlag As Boolean = False
             For Index As Integer = 1 To mPersonIndexCount

@@ -34,13 +34,13 @@ Partial Public Class Engine
     End Sub
 
     Sub Init(ByVal NameStr As String, ByVal DateStr As String)
-        Init(NameStr, DateStr, "1200", 1) 'by defualt, male, 12:00pm 
+        Init(NameStr, DateStr, "1200", eGender.Male) 'by defualt, male, 12:00pm 
     End Sub
 
     ''' <summary>
     ''' Uses the same defaults as the name overload, with an empty name.
     ''' </summary>
     Sub Init(ByVal DateStr As String)
-        Init("", DateStr, "1200", 1) 'by defualt, male, 12:00pm 
+        Init("", DateStr, "1200", eGender.Male) 'by defualt, male, 12:00pm 
     End Sub
 End Class

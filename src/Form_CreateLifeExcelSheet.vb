@@ -29,9 +29,9 @@ Public Class Form_CreateLifeExcelSheet
         index = Namelist_GetCorrespondingIndex_from_mList(mNameList, List_NameList.Items(List_NameList.SelectedIndex))
         ' Any value other than 0 or 1 leaves Gender at 0 when it is passed to Init.
         If mNameList(5, index) = 0 Then
-            Gender = 1
+            Gender = eGender.Male
         ElseIf mNameList(5, index) = 1 Then
-            Gender = -1
+            Gender = eGender.Female
         End If
         'Initialize the PersonEngine with the mNameList values
         PersonEngine.Init(mNameList(3, index), mNameList(4, index), Gender)

@@ -31,7 +31,7 @@ Public Class Form_GUI_FreeEdition
         Label_PersonName.Text = "Name: " & EngineUsed.mName
         ' Only 1 is labelled male; every other value, including the -1 passed for female, is
         ' labelled female.
-        If EngineUsed.mGender = 1 Then
+        If EngineUsed.mGender = eGender.Male Then
             Label_PersonName.Text = Label_PersonName.Text & "   (Male)"
         Else
             Label_PersonName.Text = Label_PersonName.Text & "   (Female)"
@@ -477,10 +477,10 @@ Public Class Form_GUI_FreeEdition
             If RadioButton_Male.Checked Then
                 ' 1 means male and -1 means female. InitForm tests for 1 when it writes the name
                 ' label.
-                EngineToUse.Init(TextBox_Name.Text, TextBox_DOB.Text, TextBox_TOB.Text, 1)
+                EngineToUse.Init(TextBox_Name.Text, TextBox_DOB.Text, TextBox_TOB.Text, eGender.Male)
             End If
             If RadioButton_Female.Checked Then
-                EngineToUse.Init(TextBox_Name.Text, TextBox_DOB.Text, TextBox_TOB.Text, -1)
+                EngineToUse.Init(TextBox_Name.Text, TextBox_DOB.Text, TextBox_TOB.Text, eGender.Female)
             End If
             ' compute must run before InitForm, because InitForm only reads the results.
             EngineToUse.compute()
@@ -568,10 +568,10 @@ Public Class Form_GUI_FreeEdition
 
         ' Gender is sent as 1 for male and -1 for female, the same codes used on load.
         If RadioButton_Male.Checked Then
-            EngineToUse.Init(TextBox_Name.Text, TextBox_DOB.Text, TextBox_TOB.Text, 1)
+            EngineToUse.Init(TextBox_Name.Text, TextBox_DOB.Text, TextBox_TOB.Text, eGender.Male)
         End If
         If RadioButton_Female.Checked Then
-            EngineToUse.Init(TextBox_Name.Text, TextBox_DOB.Text, TextBox_TOB.Text, -1)
+            EngineToUse.Init(TextBox_Name.Text, TextBox_DOB.Text, TextBox_TOB.Text, eGender.Female)
         End If
         ' The chart is redrawn in place on the same form, replacing the images and labels set
         ' earlier.

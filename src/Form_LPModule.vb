@@ -24,7 +24,7 @@ Public Class Form_LPModule
     Private Sub List_NameList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List_NameList.SelectedIndexChanged
         Dim index As Integer = Namelist_GetCorrespondingIndex_from_mList(mNameList, List_NameList.Text)
         If index = 0 Then Exit Sub
-        PersonEngine.Init(mNameList(2, index), mNameList(3, index), mNameList(4, index), If(Val(mNameList(5, index)) = 0, 1, -1))
+        PersonEngine.Init(mNameList(2, index), mNameList(3, index), mNameList(4, index), If(Val(mNameList(5, index)) = 0, eGender.Male, eGender.Female))
         PersonEngine.compute()
         mYearList.Re_Initialize()
         List_LuckPeriod.Items.Clear()

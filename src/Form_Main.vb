@@ -56,9 +56,9 @@ Public Class Form_Main
         Dim iGender As Integer
         ' Male maps to 1; Female, or no selection, maps to -1.
         If List_GenderList.SelectedIndex = 0 Then
-            iGender = 1
+            iGender = eGender.Male
         Else
-            iGender = -1
+            iGender = eGender.Female
         End If
         ' NameStr.Text is the group box caption, which the name selection sets, so it serves as
         ' the person's name.

@@ -65,7 +65,7 @@ Public Class Form_X_FrameFinder
         Dim pGender As Integer
         ' A stored value of 0 in column 5 gives pGender 1; any other value gives -1. The selection
         ' handler uses the same rule.
-        If mNameList(5.0, lIndex) = 0 Then pGender = 1 Else pGender = -1
+        If mNameList(5.0, lIndex) = 0 Then pGender = eGender.Male Else pGender = eGender.Female
         X.Init(mNameList(3.0, lIndex), mNameList(4.0, lIndex), pGender)
 
         If CheckBox1.Checked = True Then X.SetPillarCheckOption(Class_Enum.ePillarProperty.HeavenStem_Hour, True)
@@ -118,7 +118,7 @@ Public Class Form_X_FrameFinder
 
         Dim pGender As Integer
 
-        If mNameList(5.0, lIndex) = 0 Then pGender = 1 Else pGender = -1
+        If mNameList(5.0, lIndex) = 0 Then pGender = eGender.Male Else pGender = eGender.Female
 
         PersonEngine.Init(mNameList(3.0, lIndex), mNameList(4.0, lIndex), pGender)
         PersonEngine.compute()
