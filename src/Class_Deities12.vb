@@ -42,10 +42,10 @@ Public Class Class_Deities12
 
 
     Public Function GetDayCount(ByVal Day_eDeityDayType As Integer) As Double
-        ' 0 selects the dates to check, 1 the good dates; any other value gives 0.
-        If Day_eDeityDayType = 0 Then
+        ' EntryDay selects the dates to check, GoodDay the good dates; any other value gives 0.
+        If Day_eDeityDayType = eDeityDayType.EntryDay Then
             Return ListofDatesToCheck.GetArrayCount(1)
-        ElseIf Day_eDeityDayType = 1 Then
+        ElseIf Day_eDeityDayType = eDeityDayType.GoodDay Then
             Return ListofGoodDates.GetArrayCount(1)
         End If
         Return 0
@@ -54,9 +54,9 @@ Public Class Class_Deities12
 
     Public Function GetDateDeityString(ByVal DayType As Integer, ByVal InputDateIndex As Double) As String
 
-        If DayType = 0 Then
+        If DayType = eDeityDayType.EntryDay Then
             Return GetDeitiesDescription(CInt(ListofDatesToCheck(2, InputDateIndex)))
-        ElseIf DayType = 1 Then
+        ElseIf DayType = eDeityDayType.GoodDay Then
             Return GetDeitiesDescription(CInt(ListofGoodDates(2, InputDateIndex)))
         End If
 
@@ -65,9 +65,9 @@ Public Class Class_Deities12
 
     Public Function GetDateString(ByVal DayType As Integer, ByVal InputDateIndex As Double) As String
 
-        If DayType = 0 Then
+        If DayType = eDeityDayType.EntryDay Then
             Return CStr(ListofDatesToCheck(1, InputDateIndex))
-        ElseIf DayType = 1 Then
+        ElseIf DayType = eDeityDayType.GoodDay Then
             Return CStr(ListofGoodDates(1, InputDateIndex))
         End If
 
