@@ -21,7 +21,7 @@ Public Class Class_Today
             AnalyzeResult = "No TODAY person set"
             Exit Sub
         End If
-        Person.Init(NameList(2, NameIndex), NameList(3, NameIndex), NameList(4, NameIndex), If(Val(NameList(5, NameIndex)) = 0, eGender.Male, eGender.Female))
+        Person.Init(NameList(eNameListColumn.Name, NameIndex), NameList(eNameListColumn.DateofBirth, NameIndex), NameList(eNameListColumn.TimeofReading, NameIndex), If(Val(NameList(eNameListColumn.Gender, NameIndex)) = 0, eGender.Male, eGender.Female))
         Person.compute()
         Day.Init(DateStr, "1200", Person.mGender)
         Day.compute()

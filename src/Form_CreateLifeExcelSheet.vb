@@ -11,7 +11,7 @@ Public Class Form_CreateLifeExcelSheet
         NameList_Read(mNameList, List_NameList)
 
         ' The form stays open with an empty list.
-        If mNameList.GetArrayCount(1) = 0 Then
+        If mNameList.GetArrayCount(eNameListRow.Name) = 0 Then
             MsgBox("No name defined")
             Exit Sub
         End If
@@ -28,13 +28,13 @@ Public Class Form_CreateLifeExcelSheet
         name = List_NameList.Items.Item(List_NameList.SelectedIndex)
         index = Namelist_GetCorrespondingIndex_from_mList(mNameList, List_NameList.Items(List_NameList.SelectedIndex))
         ' Any value other than 0 or 1 leaves Gender at 0 when it is passed to Init.
-        If mNameList(5, index) = 0 Then
+        If mNameList(eNameListColumn.Gender, index) = 0 Then
             Gender = eGender.Male
-        ElseIf mNameList(5, index) = 1 Then
+        ElseIf mNameList(eNameListColumn.Gender, index) = 1 Then
             Gender = eGender.Female
         End If
         'Initialize the PersonEngine with the mNameList values
-        PersonEngine.Init(mNameList(3, index), mNameList(4, index), Gender)
+        PersonEngine.Init(mNameList(eNameListColumn.DateofBirth, index), mNameList(eNameListColumn.TimeofReading, index), Gender)
         PersonEngine.compute()
 
     End Sub

@@ -10,7 +10,7 @@ Public Class Form_LPModule
         Call NameList_Read(mNameList, Me.List_NameList)
 
         ' The form stays open with an empty list.
-        If mNameList.GetArrayCount(1) = 0 Then
+        If mNameList.GetArrayCount(eNameListRow.Name) = 0 Then
             MsgBox("No name defined")
             Exit Sub
         End If
@@ -24,7 +24,7 @@ Public Class Form_LPModule
     Private Sub List_NameList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List_NameList.SelectedIndexChanged
         Dim index As Integer = Namelist_GetCorrespondingIndex_from_mList(mNameList, List_NameList.Text)
         If index = 0 Then Exit Sub
-        PersonEngine.Init(mNameList(2, index), mNameList(3, index), mNameList(4, index), If(Val(mNameList(5, index)) = 0, eGender.Male, eGender.Female))
+        PersonEngine.Init(mNameList(eNameListColumn.Name, index), mNameList(eNameListColumn.DateofBirth, index), mNameList(eNameListColumn.TimeofReading, index), If(Val(mNameList(eNameListColumn.Gender, index)) = 0, eGender.Male, eGender.Female))
         PersonEngine.compute()
         mYearList.Re_Initialize()
         List_LuckPeriod.Items.Clear()

@@ -27,14 +27,14 @@ Public Class Form_Main
     ''' </summary>
     Private Sub List_NameList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List_NameList.SelectedIndexChanged
         Dim i As Integer
-        For i = 1 To mNameList.GetArrayCount(1)
-            If StrComp(List_NameList.Text, mNameList.value(2, i)) = 0 Then
-                NameStr.Text = mNameList.value(2, i).ToString
-                DOB.Text = mNameList.value(3, i).ToString
+        For i = 1 To mNameList.GetArrayCount(eNameListRow.Name)
+            If StrComp(List_NameList.Text, mNameList.value(eNameListColumn.Name, i)) = 0 Then
+                NameStr.Text = mNameList.value(eNameListColumn.Name, i).ToString
+                DOB.Text = mNameList.value(eNameListColumn.DateofBirth, i).ToString
                 'meaning DATE
-                TOB.Text = mNameList.value(4, i).ToString
+                TOB.Text = mNameList.value(eNameListColumn.TimeofReading, i).ToString
                 'meaning time
-                List_GenderList.SelectedIndex = Val(mNameList.value(5, i))
+                List_GenderList.SelectedIndex = Val(mNameList.value(eNameListColumn.Gender, i))
             End If
         Next i
 

@@ -16,7 +16,7 @@ Public Class Form_ParentsHealthModule
         NameList_Read(mNameList, List_NameList)
 
         ' With no names, the defaults below are never set and the inputs stay blank.
-        If mNameList.GetArrayCount(1) = 0 Then
+        If mNameList.GetArrayCount(eNameListRow.Name) = 0 Then
             MsgBox("No name defined")
             Exit Sub
         End If
@@ -55,12 +55,12 @@ Public Class Form_ParentsHealthModule
                 Index = Namelist_GetCorrespondingIndex_from_mList(mNameList, List_NameList.Items(Selection))
                 ' Gender code 0 gives 1 and 1 gives -1; any other code keeps the value from the
                 ' previous selected entry, or 0 for the first.
-                If mNameList(5, Index) = 0 Then
+                If mNameList(eNameListColumn.Gender, Index) = 0 Then
                     Value = 1
-                ElseIf mNameList(5, Index) = 1 Then
+                ElseIf mNameList(eNameListColumn.Gender, Index) = 1 Then
                     Value = -1
                 End If
-                Calculation.Init(mNameList(3, Index), mNameList(4, Index), Value)
+                Calculation.Init(mNameList(eNameListColumn.DateofBirth, Index), mNameList(eNameListColumn.TimeofReading, Index), Value)
             End If
         Next
 

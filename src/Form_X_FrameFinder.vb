@@ -12,7 +12,7 @@ Public Class Form_X_FrameFinder
         NameList_Read(mNameList, Me.List_NameList)
         ' With no names the handler returns before the defaults below are set, so both year boxes
         ' stay empty and the meaning label keeps its placeholder dots.
-        If mNameList.GetArrayCount(1) = 0 Then
+        If mNameList.GetArrayCount(eNameListRow.Name) = 0 Then
             MsgBox("No name defined")
             Exit Sub
         End If
@@ -65,8 +65,8 @@ Public Class Form_X_FrameFinder
         Dim pGender As Integer
         ' A stored value of 0 in column 5 gives pGender 1; any other value gives -1. The selection
         ' handler uses the same rule.
-        If mNameList(5.0, lIndex) = 0 Then pGender = eGender.Male Else pGender = eGender.Female
-        X.Init(mNameList(3.0, lIndex), mNameList(4.0, lIndex), pGender)
+        If mNameList(eNameListColumn.Gender, lIndex) = 0 Then pGender = eGender.Male Else pGender = eGender.Female
+        X.Init(mNameList(eNameListColumn.DateofBirth, lIndex), mNameList(eNameListColumn.TimeofReading, lIndex), pGender)
 
         If CheckBox1.Checked = True Then X.SetPillarCheckOption(Class_Enum.ePillarProperty.HeavenStem_Hour, True)
         If CheckBox2.Checked = True Then X.SetPillarCheckOption(Class_Enum.ePillarProperty.HeavenStem_Day, True)
@@ -118,9 +118,9 @@ Public Class Form_X_FrameFinder
 
         Dim pGender As Integer
 
-        If mNameList(5.0, lIndex) = 0 Then pGender = eGender.Male Else pGender = eGender.Female
+        If mNameList(eNameListColumn.Gender, lIndex) = 0 Then pGender = eGender.Male Else pGender = eGender.Female
 
-        PersonEngine.Init(mNameList(3.0, lIndex), mNameList(4.0, lIndex), pGender)
+        PersonEngine.Init(mNameList(eNameListColumn.DateofBirth, lIndex), mNameList(eNameListColumn.TimeofReading, lIndex), pGender)
         PersonEngine.compute()
 
         ' Indexes 1 to 4 fill the stem label above CheckBox1 to CheckBox4, and 5 to 8 fill the

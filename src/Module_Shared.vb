@@ -297,8 +297,8 @@ Public Module Module_Shared
     Public Sub NameList_Read(ByVal NameList As List_Class, ByVal Names As ListBox)
         ReadList(NameList_File_Path, NameList)
         Names.Items.Clear()
-        For i As Integer = 1 To NameList.GetArrayCount(1)
-            Names.Items.Add(NameList(2, i))
+        For i As Integer = 1 To NameList.GetArrayCount(eNameListRow.Name)
+            Names.Items.Add(NameList(eNameListColumn.Name, i))
         Next
     End Sub
 
@@ -349,9 +349,9 @@ Public Module Module_Shared
             NameList(4.0) = TOB
             NameList(5.0) = GenderIndex
         Else
-            NameList(3.0, Row) = DOB
-            NameList(4.0, Row) = TOB
-            NameList(5.0, Row) = GenderIndex
+            NameList(eNameListColumn.DateofBirth, Row) = DOB
+            NameList(eNameListColumn.TimeofReading, Row) = TOB
+            NameList(eNameListColumn.Gender, Row) = GenderIndex
         End If
         WriteList(NameList_File_Path, NameList, 0)
         NameList_Read(NameList, Names)
@@ -369,8 +369,8 @@ Public Module Module_Shared
     ''' The row of the name in the list, ignoring case; 0 when it is not there.
     ''' </summary>
     Public Function Namelist_GetCorrespondingIndex_from_mList(ByVal NameList As List_Class, ByVal Name As Object) As Integer
-        For i As Integer = 1 To NameList.GetArrayCount(1)
-            If StrComp(CStr(NameList(2, i)), CStr(Name), CompareMethod.Text) = 0 Then Return i
+        For i As Integer = 1 To NameList.GetArrayCount(eNameListRow.Name)
+            If StrComp(CStr(NameList(eNameListColumn.Name, i)), CStr(Name), CompareMethod.Text) = 0 Then Return i
         Next
         Return 0
     End Function
