@@ -107,7 +107,7 @@ Partial Public Class Class_Marriage_DateCheck
     Public Function GetListofGoodHoursForParticularDay(ByVal DateString As String) As String
         Dim GoodHourString As String = ""
         For ChartHour As Integer = 4 To 20 Step 2
-            ' Gender 1 is used for the date chart, and each slot re-initializes the shared
+            ' A male chart is used for the date, and each slot re-initializes the shared
             ' DateEngine.
             DateEngine.Init(DateString, ChartHour.ToString & ":00:00", eGender.Male)
             DateEngine.compute()

@@ -34,7 +34,7 @@ Public Class Form_ParentsHealthModule
         Dim Calculation As New Basic_DateCheckClash_Class
         Dim Index As Integer
         Dim Selection As Integer
-        Dim Value As Integer
+        Dim Gender As Integer
 
         If List_NameList.SelectedItems.Count = 0 Then
             MsgBox("Please make a selection")
@@ -53,14 +53,14 @@ Public Class Form_ParentsHealthModule
         For Selection = 0 To List_NameList.Items.Count - 1
             If List_NameList.GetSelected(Selection) = True Then
                 Index = Namelist_GetCorrespondingIndex_from_mList(mNameList, List_NameList.Items(Selection))
-                ' Gender code 0 gives 1 and 1 gives -1; any other code keeps the value from the
+                ' Gender code 0 gives Male and 1 gives Female; any other code keeps the value from the
                 ' previous selected entry, or 0 for the first.
                 If mNameList(eNameListColumn.Gender, Index) = 0 Then
-                    Value = 1
+                    Gender = eGender.Male
                 ElseIf mNameList(eNameListColumn.Gender, Index) = 1 Then
-                    Value = -1
+                    Gender = eGender.Female
                 End If
-                Calculation.Init(mNameList(eNameListColumn.DateofBirth, Index), mNameList(eNameListColumn.TimeofReading, Index), Value)
+                Calculation.Init(mNameList(eNameListColumn.DateofBirth, Index), mNameList(eNameListColumn.TimeofReading, Index), Gender)
             End If
         Next
 
