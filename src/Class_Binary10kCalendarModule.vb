@@ -140,7 +140,6 @@ Public Class Class_Binary10kCalendarModule
     Public Function data_decode(ByVal databyte() As Byte) As DataRecord
 
         Dim temprecord As DataRecord
-        Dim ibyte As Integer
         Dim usemask As Integer
         Dim tempstr1 As String
         Dim tempstr2 As String

@@ -1,8 +1,3 @@
-Imports Microsoft.Office.Interop
-Imports System.Runtime.InteropServices
-
-
-
 Partial Public Class Class_FrameFinder
 #Region "Private Instance Variables - Instance Of Other Class"
     ''' <summary>

@@ -137,8 +137,7 @@ End Structure
     Private Function SumDigits(ByVal InputDate As String, ByVal offset As eOffSetYear) As Integer
         Dim mYear As Integer
         Dim mMonth As Integer
-        Dim result2 As String
-        Dim sum As Integer
+        Dim Digits As String
         Dim t As Integer
         mYear = getDateComponent(InputDate, eDateComponent.eYear)
         mMonth = getDateComponent(InputDate, eDateComponent.eMonth)
@@ -148,7 +147,7 @@ End Structure
         Else
             'add together the two digit parts of the year until you get one digit
             'for 1958: 5+8 = 13, 1+3 = 4
-            result2 = CStr(mYear)
+            Digits = CStr(mYear)
             ' Mid starts at the length minus one, so a four-digit year yields its last two digits,
             ' e.g. "1958" gives "58".
             t = Val(Mid(CStr(mYear), Len(Trim(CStr(Val(mYear)))) - 1, 2))
@@ -162,14 +161,13 @@ End Structure
                     t = (t + 99) Mod 100
                 End If
             End If
-            result2 = Trim(Str(t))
+            Digits = Trim(Str(t))
             ' Repeats until one digit is left, so 99 goes to 18 and then to 9.
-            While Len(result2) > 1
-                t = Val(Mid(result2, 1, 1)) + Val(Mid(result2, 2, 1))
-                result2 = Trim(Str(t))
+            While Len(Digits) > 1
+                t = Val(Mid(Digits, 1, 1)) + Val(Mid(Digits, 2, 1))
+                Digits = Trim(Str(t))
             End While
-            sum = Val(result2)
-            SumDigits = sum
+            SumDigits = Val(Digits)
         End If
     End Function
 
